@@ -1,0 +1,70 @@
+Namespace EMP
+Partial Class frmCampaignWiz
+    Inherits DevComponents.DotNetBar.Office2007Form
+
+    Friend WithEvents tabStripMain As DevComponents.DotNetBar.TabControl
+    Friend WithEvents pnlSummary As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents tab4 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabControlPanel3 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents tab3 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabControlPanel2 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents tab2 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents tab1 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents pnlNav As System.Windows.Forms.Panel
+    Friend WithEvents btnNext As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents TabControlPanel12 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents pnlMessageBottom As System.Windows.Forms.Panel
+    Friend WithEvents tabControlMessage As DevComponents.DotNetBar.TabControl
+    Friend WithEvents tabControlHTML As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents tabHTML As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabControlPanel6 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents tabcontrolplain As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents tabPlain As DevComponents.DotNetBar.TabItem
+    Friend WithEvents btnAttach As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents txtAttach As System.Windows.Forms.TextBox
+    Friend WithEvents btnSubject As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonItem2 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents txtSubject As System.Windows.Forms.TextBox
+    Friend WithEvents txtPlain As System.Windows.Forms.TextBox
+    Friend WithEvents fdAttach As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents lblMessageInstruction As System.Windows.Forms.Label
+    Friend WithEvents lblSendInstructions As System.Windows.Forms.Label
+    Friend WithEvents btnSend As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents lblTest As System.Windows.Forms.Label
+    Friend WithEvents txtTestEmail As System.Windows.Forms.TextBox
+    Friend WithEvents btnTest As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents lblReady As System.Windows.Forms.Label
+    Friend WithEvents lblSettingsGroup As System.Windows.Forms.Label
+    Friend WithEvents lnkEditSched As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkEditThrottle As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkEditTracking As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkEditSubject As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkEditGroups As System.Windows.Forms.LinkLabel
+    Friend WithEvents ReflectionImage5 As DevComponents.DotNetBar.Controls.ReflectionImage
+    Friend WithEvents lblSettingsSchedule As System.Windows.Forms.Label
+    Friend WithEvents ReflectionImage4 As DevComponents.DotNetBar.Controls.ReflectionImage
+    Friend WithEvents lblSettingsThrottling As System.Windows.Forms.Label
+    Friend WithEvents ReflectionImage3 As DevComponents.DotNetBar.Controls.ReflectionImage
+    Friend WithEvents lblSettingsTracking As System.Windows.Forms.Label
+    Friend WithEvents ReflectionImage2 As DevComponents.DotNetBar.Controls.ReflectionImage
+    Friend WithEvents lblSettingsSubject As System.Windows.Forms.Label
+    Friend WithEvents ReflectionImage1 As DevComponents.DotNetBar.Controls.ReflectionImage
+    Friend WithEvents BalloonTip1 As DevComponents.DotNetBar.BalloonTip
+    Friend WithEvents btnSaveExit As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnSave As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnPrev As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents dlgColor As System.Windows.Forms.ColorDialog
+    Friend WithEvents pnlBottom As System.Windows.Forms.Panel
+    Friend WithEvents lstTemplates As System.Windows.Forms.ListView
+    Friend WithEvents wbRaw As System.Windows.Forms.WebBrowser
+    Friend WithEvents pnlTopTemplate As System.Windows.Forms.Panel
+    Friend WithEvents lblTemplateInstructions As System.Windows.Forms.Label
+    Friend WithEvents pnlBottomGroups As System.Windows.Forms.Panel
+    Friend WithEvents lstGroups As System.Windows.Forms.CheckedListBox
+    Friend WithEvents pnlTopGroups As System.Windows.Forms.Panel
+    Friend WithEvents lblGroupInstructions As System.Windows.Forms.Label
+    Friend WithEvents pnlTopSummary As System.Windows.Forms.Panel
+End Class
+End Namespace
