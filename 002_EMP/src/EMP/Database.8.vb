@@ -342,7 +342,7 @@ Cleanup:
             clsSig = New Signature
             clsSig.SignatureID = CInt((drSignature("SignatureID")))
             clsSig.SettingsID = CInt((drSignature("SettingsID")))
-            clsSig.mstrSignature = (drSignature("Signature")).ToString()
+            clsSig.SignatureText = (drSignature("Signature")).ToString()
             clsSig.Title = (drSignature("SignatureName")).ToString()
         Else
             strSQL = "pGetSignature"
@@ -355,7 +355,7 @@ Cleanup:
             clsSig = New Signature
             clsSig.SignatureID = CInt(drSignature("SignatureID"))
             clsSig.SettingsID = CInt(drSignature("SettingsID"))
-            clsSig.mstrSignature = CStr(drSignature("Signature"))
+            clsSig.SignatureText = CStr(drSignature("Signature"))
             clsSig.Title = CStr(drSignature("SignatureName"))
         End If
         Return clsSig
@@ -382,14 +382,14 @@ Cleanup:
             strSQL = "EXECUTE pUpdateSignature"
             clsOLE.BuildParameterList(intParamArry, "inSignatureName", "Text", 0, clsSig.Title)
             clsOLE.BuildParameterList(intParamArry, "inSettingsID", "Number", 0, CStr(clsSig.SettingsID))
-            clsOLE.BuildParameterList(intParamArry, "inSignature", "Memo", 0, clsSig.mstrSignature)
+            clsOLE.BuildParameterList(intParamArry, "inSignature", "Memo", 0, clsSig.SignatureText)
             clsOLE.BuildParameterList(intParamArry, "inSignatureID", "Number", 0, CStr(clsSig.SignatureID))
             clsOLE.ExecSQLCommand(strSQL, intParamArry)
         Else
             strSQL = "pUpdateSignature"
             clsSQL.BuildParameterList(intParamArry, "@inSignatureName", "nvarchar", 0, clsSig.Title)
             clsSQL.BuildParameterList(intParamArry, "@inSettingsID", "int", 0, CStr(clsSig.SettingsID))
-            clsSQL.BuildParameterList(intParamArry, "@inSignature", "ntext", 0, clsSig.mstrSignature)
+            clsSQL.BuildParameterList(intParamArry, "@inSignature", "ntext", 0, clsSig.SignatureText)
             clsSQL.BuildParameterList(intParamArry, "@inSignatureID", "int", 0, CStr(clsSig.SignatureID))
             clsSQL.ExecSQLCommand(strSQL, intParamArry)
         End If

@@ -88,9 +88,9 @@ Public Class DefaultEmail
                     Return "day"
                 Case EMP.Quota.EnumQuotaType.Monthly
                     Return "month"
-                Case EMP.Quota.EnumQuotaType.Hours
+                Case EMP.Quota.EnumQuotaType.Hourly
                     Return "hour"
-                ' Hours is handled here even though no preset uses it. Any value not listed gives
+                ' Hourly is handled here even though no preset uses it. Any value not listed gives
                 ' an empty unit.
                 Case Else
                     Return ""

@@ -387,7 +387,7 @@ Partial Public Class frmCampaignWiz
 
                 ' In the Basic version, a "(Premium)" template opens the registration dialog and
                 ' is not loaded.
-                If clsVersionInfo.TheVersion = enumVersion.Basic Then
+                If clsVersionInfo.TheVersion = VersionInfo.AppVersion.FreeVersion Then
                     If lvi.Text.Contains("(Premium)") Then
                         frmReg.ShowDialog()
                         Exit Sub

@@ -317,7 +317,7 @@ Public Class frmMail
         ' Always uses the signature with ID 1.
         sig = clsDB.GetSignature(1)
         If Not sig Is Nothing Then
-            txtHTML.InsertHtml(sig.c, False)
+            txtHTML.InsertHtml(sig.SignatureText, False)
             txtHTML.Refresh()
         Else
             MsgBox("You have not created a signature yet.")

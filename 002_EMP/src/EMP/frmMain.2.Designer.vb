@@ -9,8 +9,6 @@ Partial Class frmMain
     Private clsDB As New Database()
     Private clsVersionInfo As New VersionInfo()
     Private intFrmMainWindowState As Integer = 0
-    Private frmWeb As New frmWeb()
-    Private clsQ As New Queue()
     Private intCampaign As Integer = 0
     Private blnTop15 As Boolean = False
     Private clsQuota As New Quota()

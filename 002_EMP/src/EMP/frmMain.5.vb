@@ -509,8 +509,8 @@ Partial Public Class frmMain
     ''' Panel visibility is applied first, then every size is recomputed from the current form size.
     ''' Call again after anything changes the form, ribbon or status bar size.
     ''' </summary>
-    Private Sub SetMainDisplay(ByVal blnShowGrid As Boolean, ByVal blnShowBrowser As Boolean, _
-                               ByVal blnShowLeftSide As Boolean, ByVal blnShowActivity As Boolean)
+    Private Sub SetMainDisplay(Optional ByVal blnShowGrid As Boolean = False, Optional ByVal blnShowBrowser As Boolean = False, _
+                               Optional ByVal blnShowLeftSide As Boolean = False, Optional ByVal blnShowActivity As Boolean = False)
         'set the display based on what we are showing
 
         PanelEx1.Visible = blnShowLeftSide
@@ -566,7 +566,7 @@ Partial Public Class frmMain
 
         SetMainDisplay(True, False, True, False)
 
-        If clsVersionInfo.Popups() Then
+        If clsVersionInfo.Popups Then
 
             intContacts = clsDB.GetContactsCount()
 

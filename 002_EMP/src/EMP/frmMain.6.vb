@@ -50,7 +50,7 @@ Partial Public Class frmMain
                 If Now >= dtStartDateAndTime Then
                     sBar.Text = "Running Scheduled Campaign # " & intID.ToString
                     Dim RC As RunCampaign = New RunCampaign(intID)
-                    RC.ReadyToSend()
+                    RC.Run()
                     clsDB.WriteToErrorLog("Running campaign " & intID, "", "***INFORMATION***")
                     ' A one-off campaign (RepeatEvery 0) is unscheduled right after its single
                     ' run, so later ticks never see it again.
@@ -91,7 +91,7 @@ Partial Public Class frmMain
                     If tsPassed >= tsRepeat Then
                         sBar.Text = "Running Scheduled Campaign # " & intID.ToString
                         Dim RC As RunCampaign = New RunCampaign(intID)
-                        RC.ReadyToSend()
+                        RC.Run()
                         clsDB.WriteToErrorLog("Running campaign " & intID, "", "***INFORMATION***")
                         sBar.Text = "Ready."
                     End If
@@ -548,7 +548,18 @@ clean:
 
     End Sub
 
+    ''' <summary>
+    ''' A scheduled run (RunCampaign.Run) sends each saved message here, on the UI thread, through the
+    ''' same sender as Send Now; its progress reaches bwEmail's handlers.
+    ''' </summary>
     Public Sub SendSavedMessage(ByVal intSavedMessageID As Integer, ByVal intCampaignID As Integer)
+        MS = New MailSender
+        MS.Throttle = blnThrottle
+        MS.Interval = intInterval
+        MS.MessagesBetweenInterval = intMsgNum
+        MS.SavedMessageID = intSavedMessageID
+        MS.CampaignID = intCampaignID
+        MS.SendSavedMessage(bwEmail, New System.ComponentModel.DoWorkEventArgs(intCampaignID))
         Me.frmQConfig = Nothing
     End Sub
 

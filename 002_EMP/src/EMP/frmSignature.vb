@@ -28,7 +28,7 @@ Public Class frmSignature
         ' No signature was loaded, so the first save creates a new record.
         If clsSignature Is Nothing Then clsSignature = New Signature
 
-        clsSignature.c = txtHTML.BodyHtml
+        clsSignature.SignatureText = txtHTML.BodyHtml
 
         clsDB.SaveSignature(clsSignature)
 
@@ -40,7 +40,7 @@ Public Class frmSignature
 
         ' If nothing is stored, the editor keeps its designer-set document.
         If clsSignature IsNot Nothing Then
-            txtHTML.BodyHtml = clsSignature.c
+            txtHTML.BodyHtml = clsSignature.SignatureText
         End If
 
     End Sub

@@ -87,8 +87,8 @@ namespace Emp.Controllers
         public ActionResult rZyRz()
         {
             int yId = Convert.ToInt32(Session["yId"]);
-            DateTime a = db.职员日志.Where(y => y.职员ID == yId).Select(y => y.日期).Max();
-            for (DateTime b = a.AddDays(1); b <= DateTime.Today.AddDays(4d); b = b.AddDays(1d))
+            DateTime a0 = db.职员日志.Where(y => y.职员ID == yId).Select(y => y.日期).Max();
+            for (DateTime b = a0.AddDays(1); b <= DateTime.Today.AddDays(4d); b = b.AddDays(1d))
             {
                 Emp.Models.职员日志 z = new Emp.Models.职员日志();
                 z.职员ID = yId;

@@ -1,0 +1,1 @@
+<%@ WebService Language="C#" CodeBehind="Talraria.asmx.cs" Class="Emp.Talraria" %>
