@@ -80,11 +80,9 @@ Partial Public Class Database
             clsOLE.BuildParameterList(strParamList, "@inPopPort", "Text", 0, CStr(clsS.PopPort))
             clsOLE.BuildParameterList(strParamList, "@inPopUserName", "Text", 0, clsS.PopUserName)
             clsOLE.BuildParameterList(strParamList, "@inPopPassword", "Text", 0, clsS.PopPassword)
-            ' POPBeforeSMTP is always saved as True and BBWords is always saved as an empty
-            ' string. Whatever clsS holds, each save overwrites those two columns with these
-            ' values.
+            ' POPBeforeSMTP is always saved as True, whatever clsS holds.
             clsOLE.BuildParameterList(strParamList, "@inPOPBeforeSMTP", "Yes/No", 0, CStr(True))
-            clsOLE.BuildParameterList(strParamList, "@inBBWords", "Text", 50, "")
+            clsOLE.BuildParameterList(strParamList, "@inBBWords", "Text", 50, clsS.BouceBackWords)
             clsOLE.BuildParameterList(strParamList, "@inUnsubscribeWords", "Text", 50, clsS.UnsubscribeWords)
             clsOLE.BuildParameterList(strParamList, "@inUnsubscribeWeb", "Yes/No", 0, CStr(clsS.UnsubscribeWeb))
             clsOLE.BuildParameterList(strParamList, "@inUnsubscribeMail", "Yes/No", 0, CStr(clsS.UnsubscribeMail))
@@ -105,7 +103,7 @@ Partial Public Class Database
             clsSQL.BuildParameterList(strParamList, "@inPopUserName", "nvarchar", 0, clsS.PopUserName)
             clsSQL.BuildParameterList(strParamList, "@inPopPassword", "nvarchar", 0, clsS.PopPassword)
             clsSQL.BuildParameterList(strParamList, "@inPOPBeforeSMTP", "bit", 0, CStr(True))
-            clsSQL.BuildParameterList(strParamList, "@inBBWords", "nvarchar", 50, "")
+            clsSQL.BuildParameterList(strParamList, "@inBBWords", "nvarchar", 50, clsS.BouceBackWords)
             clsSQL.BuildParameterList(strParamList, "@inUnsubscribeWords", "nvarchar", 50, clsS.UnsubscribeWords)
             clsSQL.BuildParameterList(strParamList, "@inUnsubscribeWeb", "bit", 0, CStr(clsS.UnsubscribeWeb))
             clsSQL.BuildParameterList(strParamList, "@inUnsubscribeMail", "bit", 0, CStr(clsS.UnsubscribeMail))

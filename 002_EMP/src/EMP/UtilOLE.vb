@@ -19,6 +19,13 @@ Public Class UtilOLE
 
 	Private clsVersionInfo As VersionInfo
 
+	''' <summary>
+	''' Database passes Direction.knlParmInput where BuildParameterList takes the size, which is not read.
+	''' </summary>
+	Public Enum Direction
+		knlParmInput = 1
+	End Enum
+
 	Public ReadOnly Property ErrCount() As Integer
 		Get
 			Return intErrCount
@@ -99,7 +106,7 @@ Public Class UtilOLE
 		End Try
 		If ProgramGUID = "" Then
 			strSQL = "EXECUTE pUpdateGUID"
-			BuildParameterList(strParam, "inGUID", "nvarchar", 100, newGUID.ToString)
+			BuildParameterList(strParam, "inGUID", "Text", 100, newGUID.ToString)
 			Try
 				ExecSQLCommand(strSQL, strParam)
 			Catch ex As Exception
@@ -115,6 +122,16 @@ Public Class UtilOLE
 
 		strConn = "Provider=Microsoft.Jet.OLEDB.4.0;data source=" & DATASOURCE & ";User ID=" & USER_ID & ";Jet OLEDB:Database Password=" & PWD & ";"
 		sqlCon = New OleDbConnection(strConn)
+		' A missing database is made from DBPro.sql, the Jet SQL script shipped beside the program.
+		If Not File.Exists(DATASOURCE) Then
+			Directory.CreateDirectory(Path.GetDirectoryName(DATASOURCE.Replace("\", Path.DirectorySeparatorChar)))
+			File.Create(DATASOURCE).Close()
+			sqlCon.Open()
+			For Each strCmd As String In Text.RegularExpressions.Regex.Split(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DBPro.sql")), ";\s*$", Text.RegularExpressions.RegexOptions.Multiline)
+				If strCmd.Trim <> "" Then Call New OleDbCommand(strCmd, sqlCon).ExecuteNonQuery()
+			Next
+			sqlCon.Close()
+		End If
 
 		Return sqlCon
 	End Function

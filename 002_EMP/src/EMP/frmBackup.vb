@@ -26,6 +26,8 @@ Public Class frmBackup
 
     Private Sub DoBackup()
         Try
+            ' The default folder (My Documents\EMP) may not exist yet.
+            System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(txtBackupPath.Text.Replace("\", System.IO.Path.DirectorySeparatorChar)))
             ' Overwrite is on, so an earlier file at the same path is replaced without asking.
             System.IO.File.Copy(txtPath.Text, txtBackupPath.Text, True)
         Catch ex As Exception

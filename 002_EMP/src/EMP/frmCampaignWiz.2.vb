@@ -104,6 +104,9 @@ Partial Public Class frmCampaignWiz
     Public Sub InitGUI()
 
         blnFirstLoad = True
+        ' The wizard is reused: each campaign starts editable at step 1, with no step to save.
+        blnReadOnly = False
+        intStep = 0
         If CampaignID > 0 Then
             LoadCampaign()
 
@@ -114,6 +117,8 @@ Partial Public Class frmCampaignWiz
             If clsCampaign.Status = Campaign.enumStatus.Running Then blnReadOnly = True
 
             Me.Text = clsCampaign.CampaignName
+            tabStripMain.SelectedTab = tab1
+            intStep = 1
         Else
             ' A new campaign (ID 0) starts at step 1 with the name field selected.
             tabStripMain.SelectedTab = tab1

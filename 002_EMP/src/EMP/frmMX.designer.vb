@@ -1,4 +1,5 @@
 Namespace EMP
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMX
     Inherits DevComponents.DotNetBar.Office2007Form
 

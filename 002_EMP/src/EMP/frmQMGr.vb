@@ -126,7 +126,7 @@ Public Class frmQMGr
 
 
     Private Sub frmQMGr_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        Me.Icon = frmMain.btnQSettings.Icon
+        Me.Icon = frmMain.btnSMTPSettings.Icon
         LoadSettings()
     End Sub
 

@@ -72,7 +72,7 @@ Public Class frmReport
     End Sub
     Private Sub LoadCampaigns()
         Dim strRateplan As String = ""
-        Dim dsCampaign As DataSet = clsDB.GetCampaigns
+        Dim dsCampaign As DataSet = clsDB.GetCampaigns(False)
         Dim drCampaign As DataRow
         Try
             ' This probe throws when there is no table or no row. The catch then exits, leaving

@@ -132,9 +132,9 @@ Public Class MailSender
         Dim blnSuccess As Boolean = False
         Dim blnSendOneTimeOnly As Boolean
         Dim clsCampaign As Campaign
-        Dim msg As Message = New Message
+        Dim msg As EMP.Message = New EMP.Message
         Dim dr As DataRow
-        Dim group As Group = New Group
+        Dim group As EMP.Group = New EMP.Group
         Dim dsContacts As DataSet = New DataSet
         Dim drContact As DataRow = Nothing
         Dim result As CampaignResult = Nothing
@@ -387,7 +387,7 @@ Public Class MailSender
                         Dim arrAttachments() As String = msg.Attachment.Split(",")
                         Dim attachment As String
                         For Each attachment In arrAttachments
-                            attachment = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\mivoto\Attachments\" & attachment
+                            attachment = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\emp\Attachments\" & attachment
                             ' An attachment that cannot be added is skipped, and the message is
                             ' still sent without it.
                             Try

@@ -26,7 +26,7 @@ namespace Emp.Controllers
         }
         private string sTree(string pid)
         {
-            var a1 = db.工作.Where(a => a.PID == pid);
+            var a1 = db.工作.Where(a => object.Equals(a.PID, pid));
             var a2 = from a in a1
                      select new { id = a.ID, text = a.名称 };
             string l;

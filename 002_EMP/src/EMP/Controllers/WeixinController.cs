@@ -150,12 +150,12 @@ namespace Emp.Controllers
         /// </summary>
         /// <param name="id">附件ID</param>
         /// <returns></returns>
-        public Array FuJianA(int id)
+        public ActionResult FuJianA(int id)
         {
             try
             {
                 var data = db.附件.Where(a => a.ID == id).Select(a => new { a.文件 });
-                return data.First().文件.ToArray();
+                return File(data.First().文件.ToArray(), "application/octet-stream");
             }
             catch { return null; }
 

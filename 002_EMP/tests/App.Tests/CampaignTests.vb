@@ -1,0 +1,224 @@
+' Campaign jobs driven through EMP's own campaign wizard (its default instance, as frmMain uses it),
+' its dialogs and the Database class.
+Public Class CampaignTests
+    Implements IDisposable
+
+    Private ReadOnly clsDB As New Database
+    Private ReadOnly strStamp As String = Guid.NewGuid.ToString("N").Substring(0, 8)
+
+    ' Message boxes are modal: this timer clicks strBoxButton on each one and counts them.
+    Private WithEvents tmrBox As New Timer With {.Interval = 100}
+    Private strBoxButton As String = "OK"
+    Private intBoxes As Integer
+
+    Public Sub New()
+        tmrBox.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        tmrBox.Stop()
+        Wizard.Hide()
+    End Sub
+
+    Private Sub tmrBox_Tick() Handles tmrBox.Tick
+        For Each f As Form In Application.OpenForms
+            If f.GetType.Name = "MessageBoxForm" Then
+                For Each c As Control In f.Controls
+                    If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = strBoxButton Then
+                        intBoxes += 1
+                        CType(c, Button).PerformClick()
+                        Exit Sub
+                    End If
+                Next
+            End If
+        Next
+    End Sub
+
+    Private Shared ReadOnly Property Wizard As frmCampaignWiz
+        Get
+            Return Global.My.MyProject.Forms.frmCampaignWiz
+        End Get
+    End Property
+
+    Private Shared Sub Click(ByVal btn As Button)
+        Application.DoEvents()
+        btn.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>A group holding one subscribed contact; returns its name.</summary>
+    Private Function NewGroupWithContact() As String
+        Dim strGroup As String = "Group " & strStamp
+        clsDB.SaveGroup(-1, strGroup)
+        Dim c As New Contact
+        c.GroupID = clsDB.GetGroupByName(strGroup).ID
+        c.Email = strStamp & "@example.test"
+        c.FirstName = "Ann"
+        clsDB.SaveContact(c)
+        Return strGroup
+    End Function
+
+    ''' <summary>Runs the wizard as the Campaign Wizard button does, up to step 4.</summary>
+    Private Function CreateCampaign(ByVal strGroup As String) As frmCampaignWiz
+        Dim wiz As frmCampaignWiz = Wizard
+        wiz.Hide()
+        wiz.Show()
+        wiz.CampaignID = 0
+        wiz.InitGUI()
+        wiz.txtCampaignName.Text = "Campaign " & strStamp
+        Click(wiz.btnNext)
+        ' step 2: subject, a personalisation field in the editor, an attachment name
+        wiz.txtSubject.Text = "News for ###FIRSTNAME###"
+        wiz.btnPersonalize.SubItems(0).PerformClick()
+        wiz.txtAttach.Text = "price list.pdf"
+        Click(wiz.btnNext)
+        ' step 3: groups
+        If strGroup <> "" Then wiz.lstGroups.SetItemChecked(wiz.lstGroups.Items.IndexOf(strGroup), True)
+        Click(wiz.btnNext)
+        Return wiz
+    End Function
+
+    Private Function SavedMessage(ByVal intCampaignID As Integer) As EMP.Message
+        Dim ds As DataSet = clsDB.GetSavedMessageIDsForCampaign(intCampaignID)
+        Return clsDB.GetSavedMessage(ds.Tables(0).Rows(0)("SavedMessageID"))
+    End Function
+
+    <Fact>
+    Public Sub CreateInFourSteps()
+        Dim strGroup As String = NewGroupWithContact()
+        Dim wiz As frmCampaignWiz = CreateCampaign(strGroup)
+
+        Assert.Same(wiz.tab4, wiz.tabStripMain.SelectedTab)
+        Assert.Contains(strGroup & " (1 recipients)", wiz.lblSettingsGroup.Text)
+        Assert.Equal("Campaign " & strStamp, clsDB.GetCampaign(wiz.CampaignID).CampaignName)
+        Dim msg As EMP.Message = SavedMessage(wiz.CampaignID)
+        Assert.Equal("News for ###FIRSTNAME###", msg.Subject)
+        Assert.Equal("price list.pdf", msg.Attachment)
+        Assert.Contains("###" & wiz.btnPersonalize.SubItems(0).Text & "###", msg.HTML)
+        Assert.Equal(strGroup, CType(msg.Groups(0), Group).Name)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAndReopen()
+        Dim wiz As frmCampaignWiz = CreateCampaign(NewGroupWithContact())
+        Dim intID As Integer = wiz.CampaignID
+        Click(wiz.btnSaveExit)
+
+        ' as frmMain's Edit Campaign button does
+        wiz = Wizard
+        wiz.CampaignID = intID
+        wiz.Hide()
+        wiz.Show()
+        wiz.InitGUI()
+        wiz.LoadTemplates()
+        Assert.Equal("Campaign " & strStamp, wiz.txtCampaignName.Text)
+        Click(wiz.btnNext)
+        Assert.Same(wiz.tab2, wiz.tabStripMain.SelectedTab)
+        Assert.Equal("News for ###FIRSTNAME###", wiz.txtSubject.Text)
+        Assert.Equal("price list.pdf", wiz.txtAttach.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ChangeSubjectFromSummary()
+        Dim wiz As frmCampaignWiz = CreateCampaign(NewGroupWithContact())
+        wiz.frmSubject.LoadMe()
+        Assert.Equal("News for ###FIRSTNAME###", wiz.frmSubject.txtSubject.Text)
+        wiz.frmSubject.Show()
+        wiz.frmSubject.txtSubject.Text = "Changed"
+        Click(wiz.frmSubject.btnSave)
+
+        Assert.Equal("Changed", SavedMessage(wiz.CampaignID).Subject)
+        Assert.Equal("The subject line will be: Changed", wiz.lblSettingsSubject.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ChangeThrottleFromSummary()
+        Dim wiz As frmCampaignWiz = CreateCampaign(NewGroupWithContact())
+        wiz.frmThrottle.LoadMe(False, 0)
+        wiz.frmThrottle.Show()
+        wiz.frmThrottle.chkThrottle.Checked = True
+        wiz.frmThrottle.txtNumber.Text = "120"
+        Click(wiz.frmThrottle.btnSave)
+
+        Dim c As Campaign = clsDB.GetCampaign(wiz.CampaignID)
+        Assert.True(c.ThrottleEnabled)
+        Assert.Equal(120, c.ThrottleNumber)
+        Assert.Equal(3600, c.ThrottleEvery)
+    End Sub
+
+    <Fact>
+    Public Sub PreviewMessage()
+        Dim wiz As frmCampaignWiz = CreateCampaign(NewGroupWithContact())
+        Click(wiz.btnPrev)
+        Click(wiz.btnPrev)
+        Click(wiz.btnPreview)
+
+        Dim strPreview As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "emp4_4", "preview", "src.htm")
+        Assert.Contains("###" & wiz.btnPersonalize.SubItems(0).Text & "###", File.ReadAllText(strPreview))
+        Assert.True(Global.My.MyProject.Forms.frmWeb.Visible)
+        Global.My.MyProject.Forms.frmWeb.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub RenameCampaign()
+        Dim intID As Integer = CreateCampaign("").CampaignID
+        Dim frm As frmCampaign = Global.My.MyProject.Forms.frmCampaign
+        frm.intCampaignID = intID
+        frm.LoadCampagin()
+        frm.btnSave.Text = "Rename"
+        frm.Show()
+        Assert.Equal("Campaign " & strStamp, frm.TextBox1.Text)
+        frm.TextBox1.Text = "Renamed " & strStamp
+        Click(frm.btnSave)
+
+        Assert.Equal("Renamed " & strStamp, clsDB.GetCampaign(intID).CampaignName)
+    End Sub
+
+    <Fact>
+    Public Sub DuplicateCampaign()
+        Dim strGroup As String = NewGroupWithContact()
+        Dim intID As Integer = CreateCampaign(strGroup).CampaignID
+        Dim frm As New frmDuplicate
+        frm.LoadMe(intID)
+        frm.Show()
+        Click(frm.btnSave)
+
+        Dim rows() As DataRow = clsDB.GetCampaigns(False).Tables(0).Select("CampaignName = 'Copy of Campaign " & strStamp & "'")
+        Assert.Single(rows)
+        Dim intCopy As Integer = rows(0)("CampaignID")
+        Dim msg As EMP.Message = SavedMessage(intCopy)
+        Assert.NotEqual(SavedMessage(intID).MessageID, msg.MessageID)
+        Assert.Equal("News for ###FIRSTNAME###", msg.Subject)
+        Assert.Equal(strGroup, CType(msg.Groups(0), Group).Name)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteCampaign()
+        Dim intID As Integer = CreateCampaign("").CampaignID
+        Dim main As frmMain = Global.My.MyProject.Forms.frmMain
+        main.Show()
+        main.GetCampaigns()
+        Dim dt As DataTable = CType(main.dg.DataSource, DataTable)
+        For i As Integer = 0 To dt.Rows.Count - 1
+            If dt.Rows(i)("CampaignID") = intID Then main.dg.CurrentRowIndex = i : main.dg.Select(i)
+        Next
+        strBoxButton = "Yes"
+        main.btnDeleteCamp.PerformClick()
+        Application.DoEvents()
+
+        Assert.Equal(1, intBoxes)
+        Assert.Equal(0, clsDB.GetCampaign(intID).CampaignID)
+    End Sub
+
+    <Fact>
+    Public Sub SendWithoutGroupIsRefused()
+        Dim wiz As frmCampaignWiz = CreateCampaign("")
+        Assert.Equal("The campaign has not been assigned to a group and cannot be sent.", wiz.lblSettingsGroup.Text)
+        Click(wiz.btnSend)
+
+        Assert.Equal(1, intBoxes)
+        Assert.True(wiz.Visible)
+        Assert.False(Global.My.MyProject.Forms.frmMain.bwEmail.IsBusy)
+    End Sub
+
+End Class

@@ -1,0 +1,148 @@
+' Main-window jobs driven through the real frmMain (its default instance, the program's main form):
+' the Statistics, Settings and Help tabs, the colour theme, the warning on exit.
+Public Class MainWindowTests
+    Implements IDisposable
+
+    Private ReadOnly clsDB As New Database
+    Private ReadOnly dlg As New Dialogs
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        dlg.Dispose()
+    End Sub
+
+    Friend Shared ReadOnly Property Main As frmMain
+        Get
+            Dim f As frmMain = Global.My.MyProject.Forms.frmMain
+            If Not f.Visible Then f.Show() : Application.DoEvents()
+            Return f
+        End Get
+    End Property
+
+    ''' <summary>The help pages ship beside EMP.exe; under the test runner StartupPath is the runner's folder.</summary>
+    Private Shared Sub ShipHelpPages()
+        Dim strHelp As String = Path.Combine(Application.StartupPath, "help")
+        Directory.CreateDirectory(strHelp)
+        For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "help"))
+            File.Copy(f, Path.Combine(strHelp, Path.GetFileName(f)), True)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub StatisticsTabListsCampaigns()
+        Dim f As frmMain = Main
+        f.rbnReports.PerformClick()
+        Application.DoEvents()
+        Assert.True(f.dg.Visible)
+        Assert.False(f.wb.Visible)
+        Assert.Equal(clsDB.GetCampaigns(False).Tables(0).Rows.Count, CType(f.dg.DataSource, DataTable).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub SettingsTabShowsSettingsPage()
+        ShipHelpPages()
+        Dim f As frmMain = Main
+        f.rbnSettings.PerformClick()
+        Application.DoEvents()
+        Assert.True(f.wb.Visible)
+        Assert.False(f.dg.Visible)
+        Assert.EndsWith("/help/settings.htm", f.wb.Url.AbsolutePath)
+        Assert.Contains("Outgoing Mail Settings", f.wb.DocumentText)
+    End Sub
+
+    <Fact>
+    Public Sub HelpTabShowsHelpPage()
+        ShipHelpPages()
+        Dim f As frmMain = Main
+        f.rbnHelpMe.PerformClick()
+        Application.DoEvents()
+        Assert.True(f.wb.Visible)
+        Assert.EndsWith("/help/help.htm", f.wb.Url.AbsolutePath)
+        Assert.Contains("Email Marketing Pro Help", f.wb.DocumentText)
+    End Sub
+
+    <Fact>
+    Public Sub ColourThemeChangesAndIsKept()
+        Dim f As frmMain = Main
+        Try
+            f.btnSilver.PerformClick()
+            Dim silver As Color = f.BackColor
+            f.btnBlack.PerformClick()
+            Assert.Equal("Black", GetSetting("EMP", "Settings", "Theme", ""))
+            Assert.NotEqual(silver, f.BackColor)
+            ' the next start applies the kept theme
+            f.LoadMe()
+            Assert.Equal(f.BackColor, f.dg.CaptionBackColor)
+            Assert.NotEqual(silver, f.BackColor)
+        Finally
+            f.btnSilver.PerformClick()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClosingWarnsWhenCampaignsAreScheduled()
+        Dim f As frmMain = Main
+        Dim c As New Campaign
+        c.CampaignName = "Scheduled " & Guid.NewGuid.ToString("N")
+        Dim intID As Integer = clsDB.InsertCampaignSettings(c)
+        Dim frm As New frmSchedule
+        frm.CampaignID = intID
+        frm.LoadSchedule()
+        frm.Show()
+        frm.chkSchedule.Checked = True
+        frm.calDay.SetDate(Today.AddDays(30))
+        frm.btnSave.PerformClick()
+        Try
+            f.EnableScheduleTimer()
+            dlg.Answer = "No"
+            f.Close()
+            Application.DoEvents()
+            Assert.StartsWith("You have campaigns scheduled to run in the future.", dlg.LastText)
+            Assert.True(f.Visible)
+        Finally
+            clsDB.RemoveCampaignScheduled(intID)
+            clsDB.DeleteCampaign(intID)
+            f.EnableScheduleTimer()
+        End Try
+    End Sub
+
+End Class
+
+''' <summary>
+''' Modal windows block the test: this timer answers each message box with Answer (keeping its text
+''' in LastText) and closes the print preview, keeping the report it showed.
+''' </summary>
+Friend Class Dialogs
+    Implements IDisposable
+
+    Private WithEvents tmr As New Timer With {.Interval = 100}
+    Public Answer As String = "OK"
+    Public LastText As String = ""
+    Public Previewed As Printing.PrintDocument
+
+    Public Sub New()
+        tmr.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        tmr.Stop()
+    End Sub
+
+    Private Sub tmr_Tick() Handles tmr.Tick
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is PrintPreviewDialog AndAlso f.Visible Then
+                Previewed = CType(f, PrintPreviewDialog).Document
+                f.Close()
+                Exit Sub
+            End If
+            If f.GetType.Name = "MessageBoxForm" Then
+                LastText = CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+                For Each c As Control In f.Controls
+                    If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = Answer Then
+                        CType(c, Button).PerformClick()
+                        Exit Sub
+                    End If
+                Next
+            End If
+        Next
+    End Sub
+End Class

@@ -1,0 +1,68 @@
+// Stand-in for DevComponents.DotNetBar : ButtonX, LabelX, the reflection controls and BalloonTip as plain WinForms controls.
+using System.ComponentModel;
+using System.Drawing;
+using System.Text.RegularExpressions;
+using System.Windows.Forms;
+
+namespace DevComponents.DotNetBar
+{
+    public class ButtonX : Button
+    {
+        readonly BaseItem popup = new BaseItem();
+        ToolTip tip;
+        string tooltip;
+
+        public ToolStripItemCollection SubItems => popup.DropDownItems;
+
+        // opens the sub-items as a menu under the button
+        public bool Expanded
+        {
+            get => popup.DropDown.Visible;
+            set { if (value) popup.PopupAt(this, new Point(0, Height)); else popup.DropDown.Close(); }
+        }
+
+        public eButtonTextAlignment TextAlignment
+        {
+            get => TextAlign == ContentAlignment.MiddleLeft ? eButtonTextAlignment.Left : eButtonTextAlignment.Center;
+            set
+            {
+                bool left = value == eButtonTextAlignment.Left;
+                TextAlign = left ? ContentAlignment.MiddleLeft : ContentAlignment.MiddleCenter;
+                ImageAlign = TextAlign;
+                TextImageRelation = left ? TextImageRelation.ImageBeforeText : TextImageRelation.Overlay;
+            }
+        }
+
+        public string Tooltip
+        {
+            get => tooltip;
+            set { tooltip = value; (tip = tip ?? new ToolTip()).SetToolTip(this, value); }
+        }
+    }
+
+    // DotNetBar labels take text markup (<b>, <font ...>); shown here as plain text
+    public class LabelX : Label
+    {
+        public StringAlignment TextLineAlignment { get; set; }
+        public bool WordWrap { get; set; }
+        public override string Text { get => base.Text; set => base.Text = value == null ? null : Regex.Replace(value, "<[^>]*>", ""); }
+    }
+
+    public class BalloonTip : Component
+    {
+        readonly ToolTip tip = new ToolTip();
+        public BalloonTip() { }
+        public BalloonTip(IContainer container) { container.Add(this); }
+        public void SetBalloonText(Control ctl, string text) => tip.SetToolTip(ctl, text);
+    }
+}
+
+namespace DevComponents.DotNetBar.Controls
+{
+    public class ReflectionLabel : Label
+    {
+        public override string Text { get => base.Text; set => base.Text = value == null ? null : Regex.Replace(value, "<[^>]*>", ""); }
+    }
+
+    public class ReflectionImage : PictureBox { }
+}
