@@ -14,6 +14,10 @@ namespace DevComponents.DotNetBar
 
         public ToolStripItemCollection SubItems => popup.DropDownItems;
 
+        // a click opens the sub-items
+        public bool AutoExpandOnClick { get; set; }
+        protected override void OnClick(System.EventArgs e) { base.OnClick(e); if (AutoExpandOnClick) Expanded = true; }
+
         // opens the sub-items as a menu under the button
         public bool Expanded
         {

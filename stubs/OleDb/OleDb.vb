@@ -415,6 +415,9 @@ Namespace System.Data.OleDb
             ' SELECT TOP n ... becomes SELECT ... LIMIT n.
             m = Regex.Match(strSQL, "^(\s*SELECT\s+(?:DISTINCT\s+)?)TOP\s+(\d+)\s+(.*)$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             If m.Success Then strSQL = m.Groups(1).Value & m.Groups(3).Value & " LIMIT " & m.Groups(2).Value
+            ' UPDATE t SET t.col = ...: SQLite takes no table name before an assigned column.
+            m = Regex.Match(strSQL, "^\s*UPDATE\s+(\[?\w+\]?)\s+SET\s", RegexOptions.IgnoreCase)
+            If m.Success Then strSQL = Regex.Replace(strSQL, "(\bSET\s+|,\s*)" & Regex.Escape(m.Groups(1).Value) & "\.", "$1", RegexOptions.IgnoreCase)
             If blnDDL Then strSQL = Regex.Replace(strSQL, "INTEGER\s+PRIMARY\s+KEY", "INTEGER PRIMARY KEY AUTOINCREMENT", RegexOptions.IgnoreCase)
 
             Dim sqlCmd As New SqliteCommand(strSQL, Db)

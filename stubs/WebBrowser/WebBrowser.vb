@@ -70,7 +70,8 @@ Namespace System.Windows.Forms
 
         Public Sub Navigate(ByVal url As Uri)
             If url.IsFile Then
-                Navigate(url.LocalPath)
+                ' "file:///" & "/home/..." (four slashes, as the wizard builds it here) names a local path, not a server
+                Navigate(If(url.Host = "", url.LocalPath, "/" & url.Host & Uri.UnescapeDataString(url.AbsolutePath)))
             Else
                 ' no browser engine and no network: the address is shown instead of the page
                 Load(url, url.ToString)

@@ -214,7 +214,8 @@ Partial Public Class frmCampaignWiz
         For Each s In files
             'add the file to the imagelist
             fi = New FileInfo(s)
-            ImageList1.Images.Add(fi.Name.Replace(".jpg", ""), Image.FromFile(s))
+            ' GDI+ reads the path as given, so "\" must be this system's separator
+            ImageList1.Images.Add(fi.Name.Replace(".jpg", ""), Image.FromFile(s.Replace("\", Path.DirectorySeparatorChar)))
         Next
 
     End Sub

@@ -20,7 +20,7 @@ Public Class frmCanSpam
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        If Not Validator.IsValidEmailAddress(txtUnsubscribeEmail.Text) Then
+        If txtUnsubscribeEmail.Text.Trim <> "" AndAlso Not Validator.IsValidEmailAddress(txtUnsubscribeEmail.Text) Then
             lblErr.Text = "Please enter a valid unsubscribe e-mail address."
             Exit Sub
         End If

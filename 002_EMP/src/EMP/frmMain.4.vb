@@ -111,14 +111,12 @@ Partial Public Class frmMain
                 ID.HeaderText = "ID"
                 ID.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(ID)
-                dg.TableStyles.Add(ts)
 
                 Email.Width = 200
                 Email.MappingName = "Email"
                 Email.HeaderText = "Email Address"
                 Email.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(Email)
-                dg.TableStyles.Add(ts)
 
                 ' Only the "SEARCH" layout shows the group column, read from the "Name" field,
                 ' placed right after the e-mail column.
@@ -128,7 +126,6 @@ Partial Public Class frmMain
                     GroupName.HeaderText = "Group"
                     GroupName.TextBox.ReadOnly = True
                     ts.GridColumnStyles.Add(GroupName)
-                    dg.TableStyles.Add(ts)
                 End If
 
                 FirstName.Width = 150
@@ -136,21 +133,18 @@ Partial Public Class frmMain
                 FirstName.HeaderText = "First Name"
                 FirstName.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(FirstName)
-                dg.TableStyles.Add(ts)
 
                 LastName.Width = 150
                 LastName.MappingName = "LastName"
                 LastName.HeaderText = "Last Name"
                 LastName.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(LastName)
-                dg.TableStyles.Add(ts)
 
                 JobTitle.Width = 150
                 JobTitle.MappingName = "JobTitle"
                 JobTitle.HeaderText = "Job Title"
                 JobTitle.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(JobTitle)
-                dg.TableStyles.Add(ts)
 
 
                 Company.Width = 150
@@ -158,98 +152,84 @@ Partial Public Class frmMain
                 Company.HeaderText = "Company"
                 Company.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(Company)
-                dg.TableStyles.Add(ts)
 
                 Address.Width = 150
                 Address.MappingName = "Address"
                 Address.HeaderText = "Address"
                 Address.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(Address)
-                dg.TableStyles.Add(ts)
 
                 City.Width = 150
                 City.MappingName = "City"
                 City.HeaderText = "City"
                 City.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(City)
-                dg.TableStyles.Add(ts)
 
                 State.Width = 50
                 State.MappingName = "State"
                 State.HeaderText = "State"
                 State.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(State)
-                dg.TableStyles.Add(ts)
 
                 ZipPostal.Width = 50
                 ZipPostal.MappingName = "ZipPostal"
                 ZipPostal.HeaderText = "Zip Code"
                 ZipPostal.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(ZipPostal)
-                dg.TableStyles.Add(ts)
 
                 Country.Width = 150
                 Country.MappingName = "Country"
                 Country.HeaderText = "Country"
                 Country.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(Country)
-                dg.TableStyles.Add(ts)
 
                 Phone.Width = 100
                 Phone.MappingName = "Phone"
                 Phone.HeaderText = "Phone"
                 Phone.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(Phone)
-                dg.TableStyles.Add(ts)
 
                 Fax.Width = 100
                 Fax.MappingName = "Fax"
                 Fax.HeaderText = "Fax"
                 Fax.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(Fax)
-                dg.TableStyles.Add(ts)
 
                 Custom1.Width = 150
                 Custom1.MappingName = "Custom1"
                 Custom1.HeaderText = "Custom1"
                 Custom1.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(Custom1)
-                dg.TableStyles.Add(ts)
 
                 Custom2.Width = 150
                 Custom2.MappingName = "Custom2"
                 Custom2.HeaderText = "Custom2"
                 Custom2.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(Custom2)
-                dg.TableStyles.Add(ts)
 
                 Custom3.Width = 150
                 Custom3.MappingName = "Custom3"
                 Custom3.HeaderText = "Custom3"
                 Custom3.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(Custom3)
-                dg.TableStyles.Add(ts)
 
                 Custom4.Width = 150
                 Custom4.MappingName = "Custom4"
                 Custom4.HeaderText = "Custom4"
                 Custom4.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(Custom4)
-                dg.TableStyles.Add(ts)
 
                 Custom5.Width = 150
                 Custom5.MappingName = "Custom5"
                 Custom5.HeaderText = "Custom5"
                 Custom5.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(Custom5)
-                dg.TableStyles.Add(ts)
 
                 Subscribed.Width = 75
                 Subscribed.MappingName = "Subscribed"
                 Subscribed.HeaderText = "Subscribed"
                 Subscribed.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(Subscribed)
-                dg.TableStyles.Add(ts)
 
                 DateSubscribed.Width = 75
                 DateSubscribed.MappingName = "SubscribeDate"
@@ -273,42 +253,36 @@ Partial Public Class frmMain
                 ID.HeaderText = "ID"
                 ID.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(ID)
-                dg.TableStyles.Add(ts)
 
                 strFrom.Width = 150
                 strFrom.MappingName = "From"
                 strFrom.HeaderText = "From"
                 strFrom.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(strFrom)
-                dg.TableStyles.Add(ts)
 
                 strToGroup.Width = 150
                 strToGroup.MappingName = "ToGroup"
                 strToGroup.HeaderText = "To: Group"
                 strToGroup.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(strToGroup)
-                dg.TableStyles.Add(ts)
 
                 strSubject.Width = 150
                 strSubject.MappingName = "Subject"
                 strSubject.HeaderText = "Subject"
                 strSubject.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(strSubject)
-                dg.TableStyles.Add(ts)
 
                 CreateDate.Width = 150
                 CreateDate.MappingName = "CreateDate"
                 CreateDate.HeaderText = "Date Created"
                 CreateDate.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(CreateDate)
-                dg.TableStyles.Add(ts)
 
                 SavedDate.Width = 150
                 SavedDate.MappingName = "SavedDate"
                 SavedDate.HeaderText = "Date Saved"
                 SavedDate.TextBox.ReadOnly = True
                 ts.GridColumnStyles.Add(SavedDate)
-                dg.TableStyles.Add(ts)
 
                 SentDate.Width = 150
                 SentDate.MappingName = "SentDate"

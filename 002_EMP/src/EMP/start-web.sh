@@ -1,7 +1,8 @@
 #!/bin/bash
 # Builds the web application (Web.csproj) and serves this folder on 127.0.0.1: the SQL Server stand-in
 # (../../../stubs/SqlServer) with the database script, fastcgi-mono-server4 and nginx in front of it.
-# Debian packages: mono-complete mono-fastcgi-server4 nginx-light.   Stop with: ./start-web.sh stop
+# Debian packages: mono-complete mono-fastcgi-server4 nginx-light; the stand-in is built by the dotnet SDK.
+# Stop with: ./start-web.sh stop
 # Settings: EMP_PORT (web, 8092), EMP_FCGI_PORT (9001), EMP_RUN (pid files, logs, data: /tmp/emp-web).
 set -e
 here=$(cd "$(dirname "$0")" && pwd)
@@ -19,6 +20,14 @@ stop
 mkdir -p "$run"
 
 dotnet build "$here/Web.csproj" -c Release -nologo -v q
+stubs="$here/../../../stubs/SqlServer"
+dotnet build "$stubs" -c Release -nologo -v q
+
+# the database c9b12: made from App_Data/Emp.sql when $run/data holds none yet (Web.config's DefaultConnection)
+dotnet "$stubs/bin/Release/net10.0/SqlServer.dll" --port 14330 --data "$run/data" --script "$here/App_Data/Emp.sql" \
+  --login emp:emp --quiet > "$run/sqlserver.log" 2>&1 &
+echo $! > "$run/sqlserver.pid"
+for i in $(seq 1 60); do grep -q ready "$run/sqlserver.log" && break; sleep 1; done
 
 cat > "$run/nginx.conf" <<CONF
 pid $run/nginx.pid;

@@ -7,7 +7,12 @@ Public Class ContactsFormsTests
 
     Private ReadOnly strStamp As String = Guid.NewGuid.ToString("N").Substring(0, 8)
 
-    Private Shared Sub Click(ByVal btn As Button)
+    Shared Sub New()
+        ' The campaign wizard refreshes the main window, which is made first, on the program's own database.
+        Dim f As frmMain = Global.My.MyProject.Forms.frmMain
+    End Sub
+
+    Private Shared Sub Click(ByVal btn As Object)
         Application.DoEvents()
         btn.PerformClick()
         Application.DoEvents()
@@ -176,6 +181,24 @@ Public Class ContactsFormsTests
         frm.Close()
     End Sub
 
+    <Fact>
+    Public Sub PopTestLogsIn()
+        Using sink As New MailSink
+            Dim frm As New frmPOPSettings
+            frm.Show()
+            Application.DoEvents()
+            frm.txtServer.Text = "127.0.0.1"
+            frm.txtPort.Text = sink.PopPort
+            frm.txtUserName.Text = sink.User
+            frm.txtPassword.Text = sink.Password
+            Click(frm.btnTest)
+            Dim t As frmTest = Application.OpenForms.OfType(Of frmTest).Last
+            Assert.Equal("Connection successful!", t.lstResults.Items(0).Text)
+            t.Close()
+            frm.Close()
+        End Using
+    End Sub
+
     ''' <summary>Points the POP settings at the sink and runs the check window in one mode.</summary>
     Private Function RunCheck(ByVal sink As MailSink, ByVal setMode As Action(Of frmUnsubscribe), Optional ByVal intGroup As Integer = 0) As frmUnsubscribe
         Dim s As Settings = clsDB.GetSettings
@@ -262,7 +285,13 @@ Public Class ContactsFormsTests
         Assert.Equal("Acme " & strStamp, cust.Company)
         Assert.Equal("leave@acme.example.test", cust.UnsubscribeEmail)
 
-        ' the campaign wizard's Insert Address button on the message step
+        ' the campaign wizard's Insert Address button on the message step; its data folder as installed
+        Dim strData As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "emp4_4")
+        For Each strFile As String In Directory.GetFiles(strData, "*", SearchOption.AllDirectories)
+            Dim strTo As String = Path.Combine(strDir, "emp4_4", strFile.Substring(strData.Length + 1))
+            Directory.CreateDirectory(Path.GetDirectoryName(strTo))
+            File.Copy(strFile, strTo, True)
+        Next
         Dim wiz As frmCampaignWiz = Global.My.MyProject.Forms.frmCampaignWiz
         wiz.Show()
         wiz.CampaignID = 0

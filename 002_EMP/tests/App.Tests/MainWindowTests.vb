@@ -6,8 +6,11 @@ Public Class MainWindowTests
     Private ReadOnly clsDB As New Database
     Private ReadOnly dlg As New Dialogs
 
+    Private strShipped As String
+
     Public Sub Dispose() Implements IDisposable.Dispose
         dlg.Dispose()
+        If strShipped IsNot Nothing Then Directory.Delete(strShipped, True)
     End Sub
 
     Friend Shared ReadOnly Property Main As frmMain
@@ -19,9 +22,11 @@ Public Class MainWindowTests
     End Property
 
     ''' <summary>The help pages ship beside EMP.exe; under the test runner StartupPath is the runner's folder.</summary>
-    Private Shared Sub ShipHelpPages()
+    Private Sub ShipHelpPages()
         Dim strHelp As String = Path.Combine(Application.StartupPath, "help")
+        If Directory.Exists(strHelp) Then Exit Sub
         Directory.CreateDirectory(strHelp)
+        strShipped = strHelp
         For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "help"))
             File.Copy(f, Path.Combine(strHelp, Path.GetFileName(f)), True)
         Next
@@ -65,7 +70,7 @@ Public Class MainWindowTests
         Dim f As frmMain = Main
         Try
             f.btnSilver.PerformClick()
-            Dim silver As Color = f.BackColor
+            Dim silver As System.Drawing.Color = f.BackColor
             f.btnBlack.PerformClick()
             Assert.Equal("Black", GetSetting("EMP", "Settings", "Theme", ""))
             Assert.NotEqual(silver, f.BackColor)
@@ -83,6 +88,7 @@ Public Class MainWindowTests
         Dim f As frmMain = Main
         Dim c As New Campaign
         c.CampaignName = "Scheduled " & Guid.NewGuid.ToString("N")
+        c.GUID = Guid.NewGuid.ToString
         Dim intID As Integer = clsDB.InsertCampaignSettings(c)
         Dim frm As New frmSchedule
         frm.CampaignID = intID
@@ -117,7 +123,7 @@ Friend Class Dialogs
     Private WithEvents tmr As New Timer With {.Interval = 100}
     Public Answer As String = "OK"
     Public LastText As String = ""
-    Public Previewed As Printing.PrintDocument
+    Public Previewed As System.Drawing.Printing.PrintDocument
 
     Public Sub New()
         tmr.Start()

@@ -38,7 +38,7 @@ Public Class ReportsTests
     End Function
 
     Private Shared Sub Serve(ByVal cl As TcpClient)
-        Using cl, r As New IO.StreamReader(cl.GetStream), w As New IO.StreamWriter(cl.GetStream)
+        Using r As New IO.StreamReader(cl.GetStream), w As New IO.StreamWriter(cl.GetStream)
             w.AutoFlush = True : w.NewLine = vbCrLf
             w.WriteLine("220 sink")
             Dim strLine As String = r.ReadLine()
@@ -57,6 +57,7 @@ Public Class ReportsTests
                 strLine = r.ReadLine()
             Loop
         End Using
+        cl.Close()
     End Sub
 
     ''' <summary>
@@ -92,6 +93,7 @@ Public Class ReportsTests
 
         Dim camp As New Campaign
         camp.CampaignName = "Reports " & strStamp
+        camp.GUID = Guid.NewGuid.ToString
         intCampaign = clsDB.InsertCampaignSettings(camp)
         Dim msg As New EMP.Message
         msg.Subject = "Report test"
@@ -99,6 +101,7 @@ Public Class ReportsTests
         msg.Plain = "Hello"
         msg.IsHTML = True
         msg.IsPlain = True
+        msg.Charset = "utf-8 (utf-8)"
         msg.IsSaved = True
         msg.Guid = Guid.NewGuid.ToString
         msg.Groups.Add(g)
@@ -111,8 +114,8 @@ Public Class ReportsTests
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         Loop
-        clsDB.UpdateCampaignStats(New ArrayList({Address("bounce")}), "B")
-        clsDB.UpdateCampaignStats(New ArrayList({Address("unsub")}), "U")
+        clsDB.UpdateCampaignStats(New Collections.ArrayList({Address("bounce")}), "B")
+        clsDB.UpdateCampaignStats(New Collections.ArrayList({Address("unsub")}), "U")
     End Sub
 
     ''' <summary>Selects the campaign on the Statistics tab, clicks btn and returns the report previewed.</summary>
@@ -144,7 +147,7 @@ Public Class ReportsTests
         Assert.Equal("Campaign Summary", rpt.DocumentName)
         Assert.NotEqual(0, rpt.DataView.Count)
         ' the table prints
-        Dim pc As New Printing.PreviewPrintController
+        Dim pc As New System.Drawing.Printing.PreviewPrintController
         rpt.PrintController = pc
         rpt.Print()
         Assert.NotEmpty(pc.GetPreviewPageInfo())
