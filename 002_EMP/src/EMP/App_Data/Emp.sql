@@ -1889,18 +1889,18 @@ CREATE FUNCTION dbo.QianDan(@gw nvarchar(10), @xm nvarchar(4), @dw nvarchar(10),
      OR (@i = 3 AND q.待签 = 1 AND d.经办人 = @xm AND d.日期 >= @sj)
 )
 GO
--- Rows a new install needs: settings, the unit tree, departments and positions, staff who can sign in (password 123456),
+-- Rows a new install needs: settings, the unit tree, departments and positions, staff who can sign in (password 123),
 -- the work-type tree (工作: i is the work type gz, 表 its header table) and the approval flows of 文件 and 费用单.
 INSERT INTO dbo.环境 (ID, 注册单位) VALUES (1, N'演示公司')
 INSERT INTO dbo.分子 (zi, 分子ID, 简称, 名称, 组织ID) VALUES (1, '0101', N'总部', N'总部', '01'), (2, '0102', N'一分公司', N'第一分公司', '01')
 INSERT INTO dbo.部门 (名称, 分子ID) VALUES (N'办公室', '0101'), (N'财务部', '0101'), (N'工程部', '0102')
 INSERT INTO dbo.岗位 (名称, 部门, 分子ID) VALUES (N'经理', N'办公室', '0101'), (N'办公室主任', N'办公室', '0101'), (N'会计', N'财务部', '0101'), (N'项目经理', N'工程部', '0102')
 INSERT INTO dbo.职员 (姓名, PW, 手机, 岗位, 部门, 分子ID, 分子简称, 组织ID) VALUES
-  (N'张伟', '123456', NULL, N'经理', N'办公室', '0101', N'总部', '01'),
-  (N'王芳', '123456', NULL, N'办公室主任', N'办公室', '0101', N'总部', '01'),
-  (N'李娜', '123456', NULL, N'会计', N'财务部', '0101', N'总部', '01')
+  (N'张三', '123', NULL, N'经理', N'办公室', '0101', N'总部', '01'),
+  (N'李四', '123', NULL, N'办公室主任', N'办公室', '0101', N'总部', '01'),
+  (N'王五', '123', NULL, N'会计', N'财务部', '0101', N'总部', '01')
 INSERT INTO dbo.职员岗位 (姓名, 序号, 岗位, zi, 职员ID, 分子ID, 分子简称, 部门, 组织ID, 组织名称, 开资) VALUES
-  (N'张伟', 1, N'项目经理', 2, 1, '0102', N'一分公司', N'工程部', '01', N'集团', 0)
+  (N'张三', 1, N'项目经理', 2, 1, '0102', N'一分公司', N'工程部', '01', N'集团', 0)
 INSERT INTO dbo.账套 (ID, 名称, 分子ID) VALUES (1, N'总部账套', '0101')
 INSERT INTO dbo.工作 (ID, PID, 名称, 原名, i, 表, 末级, 可签) VALUES
   ('01', NULL, N'行政', N'行政', 1, NULL, 0, 0),
