@@ -9,6 +9,7 @@ appdata="${XDG_CONFIG_HOME:-$HOME/.config}"
 mkdir -p "$appdata"
 cp -rn "$bin/emp4_4" "$appdata/"
 export MONO_IOMAP=all
+pgrep -x cupsd >/dev/null || cupsd   # the printer that print preview needs (install.sh)
 cd "$bin"
 if [ -n "${DISPLAY:-}" ]; then exec mono EMP.exe "$@"; fi
 exec xvfb-run -a -s "-screen 0 1280x1024x24" mono EMP.exe "$@"

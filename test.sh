@@ -3,6 +3,7 @@
 set -o pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
+pgrep -x cupsd >/dev/null || cupsd   # the printer that print preview needs (install.sh)
 export MONO_REGISTRY_PATH="${MONO_REGISTRY_PATH:-$PWD/.registry}"
 export LANG=C.UTF-8
 out=$(mktemp)

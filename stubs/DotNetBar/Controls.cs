@@ -8,11 +8,12 @@ namespace DevComponents.DotNetBar
 {
     public class ButtonX : Button
     {
-        readonly BaseItem popup = new BaseItem();
+        // a menu of its own: Mono's drop-down of an item that sits on no strip fails to paint
+        readonly ContextMenuStrip popup = new ContextMenuStrip();
         ToolTip tip;
         string tooltip;
 
-        public ToolStripItemCollection SubItems => popup.DropDownItems;
+        public ToolStripItemCollection SubItems => popup.Items;
 
         // a click opens the sub-items
         public bool AutoExpandOnClick { get; set; }
@@ -21,8 +22,8 @@ namespace DevComponents.DotNetBar
         // opens the sub-items as a menu under the button
         public bool Expanded
         {
-            get => popup.DropDown.Visible;
-            set { if (value) popup.PopupAt(this, new Point(0, Height)); else popup.DropDown.Close(); }
+            get => popup.Visible;
+            set { if (!value) popup.Close(); else if (popup.Items.Count > 0) popup.Show(this, new Point(0, Height)); }
         }
 
         public eButtonTextAlignment TextAlignment
