@@ -17,7 +17,7 @@ namespace DevComponents.DotNetBar
         public static void ChangeOffice2007ColorTable(Control target, eOffice2007ColorScheme scheme)
         {
             target.BackColor = scheme == eOffice2007ColorScheme.Black ? Color.FromArgb(83, 83, 83)
-                : scheme == eOffice2007ColorScheme.Silver ? Color.FromArgb(208, 212, 221) : Color.FromArgb(191, 219, 255);
+                : scheme == eOffice2007ColorScheme.Silver ? Color.FromArgb(111, 121, 145) : Color.FromArgb(79, 129, 189);
         }
     }
 
@@ -29,6 +29,7 @@ namespace DevComponents.DotNetBar
 
         public RibbonControl()
         {
+            BackColor = SystemColors.Control;
             Controls.Add(tabs);
             Controls.Add(qat);
         }
@@ -40,6 +41,8 @@ namespace DevComponents.DotNetBar
         public eOffice2007ColorScheme Office2007ColorTable { get; set; }
         public eDotNetBarStyle Style { get; set; }
         public int TabGroupHeight { get; set; }
+
+        protected override void OnFontChanged(EventArgs e) { base.OnFontChanged(e); tabs.Font = qat.Font = Font; }
 
         protected override void OnControlAdded(ControlEventArgs e)
         {
@@ -91,6 +94,7 @@ namespace DevComponents.DotNetBar
         public new Padding Padding { get; set; }
 
         protected override void OnTextChanged(EventArgs e) { base.OnTextChanged(e); caption.Text = Text; }
+        protected override void OnFontChanged(EventArgs e) { base.OnFontChanged(e); strip.Font = Font; }
     }
 
     public class Bar : ToolStrip, ISupportInitialize

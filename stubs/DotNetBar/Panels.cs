@@ -9,6 +9,7 @@ namespace DevComponents.DotNetBar
 {
     public class PanelEx : Panel
     {
+        public PanelEx() { BackColor = SystemColors.Control; }
         public ItemStyle Style { get; } = new ItemStyle();
         public Color CanvasColor { get; set; }
         public eDotNetBarStyle ColorSchemeStyle { get; set; }

@@ -124,6 +124,7 @@ public sealed class Db : IDisposable {
         var first = vals.FirstOrDefault(v => v != null && v is not DBNull);
         return first switch {
             long => vals.All(v => v is not long l || (l >= int.MinValue && l <= int.MaxValue)) ? new TypeInfo { T = TypeInfo.INTN, Len = 4 } : new TypeInfo { T = TypeInfo.INTN, Len = 8 },
+            string when vals.All(v => v is not string x || System.Text.RegularExpressions.Regex.IsMatch(x, @"^\d{4}-\d\d-\d\d \d\d:\d\d:\d\d\.\d{3}$")) => new TypeInfo { T = TypeInfo.DTN, Len = 8 },   // datetimes are stored in this one form (MAX(日期))
             double => new TypeInfo { T = TypeInfo.FLTN, Len = 8 },
             byte[] => new TypeInfo { T = TypeInfo.BIGVARBIN, Len = 0xFFFF },
             _ => new TypeInfo { T = TypeInfo.NVARCHAR, Len = 4000 } };

@@ -1,37 +1,31 @@
 ' Campaign jobs driven through EMP's own campaign wizard (its default instance, as frmMain uses it),
-' its dialogs and the Database class.
+' its dialogs and the Database class, on the program's own database (as frmMain uses it).
 Public Class CampaignTests
     Implements IDisposable
 
     Private ReadOnly clsDB As New Database
+    Private ReadOnly dlg As New Dialogs
     Private ReadOnly strStamp As String = Guid.NewGuid.ToString("N").Substring(0, 8)
 
-    ' Message boxes are modal: this timer clicks strBoxButton on each one and counts them.
-    Private WithEvents tmrBox As New Timer With {.Interval = 100}
-    Private strBoxButton As String = "OK"
-    Private intBoxes As Integer
+    ''' <summary>The wizard's data folder (templates, editor and preview pages), put in place as run-emp.sh does.</summary>
+    Shared Sub New()
+        Dim strData As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "emp4_4")
+        Dim strAppData As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
+        For Each strFile As String In Directory.GetFiles(strData, "*", SearchOption.AllDirectories)
+            Dim strTo As String = Path.Combine(strAppData, "emp4_4", strFile.Substring(strData.Length + 1))
+            Directory.CreateDirectory(Path.GetDirectoryName(strTo))
+            If Not File.Exists(strTo) Then File.Copy(strFile, strTo)
+        Next
+    End Sub
 
     Public Sub New()
-        tmrBox.Start()
+        ' a wizard made on this database
+        Global.My.MyProject.Forms.frmCampaignWiz = Nothing
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        tmrBox.Stop()
+        dlg.Dispose()
         Wizard.Hide()
-    End Sub
-
-    Private Sub tmrBox_Tick() Handles tmrBox.Tick
-        For Each f As Form In Application.OpenForms
-            If f.GetType.Name = "MessageBoxForm" Then
-                For Each c As Control In f.Controls
-                    If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = strBoxButton Then
-                        intBoxes += 1
-                        CType(c, Button).PerformClick()
-                        Exit Sub
-                    End If
-                Next
-            End If
-        Next
     End Sub
 
     Private Shared ReadOnly Property Wizard As frmCampaignWiz
@@ -195,18 +189,17 @@ Public Class CampaignTests
     <Fact>
     Public Sub DeleteCampaign()
         Dim intID As Integer = CreateCampaign("").CampaignID
-        Dim main As frmMain = Global.My.MyProject.Forms.frmMain
-        main.Show()
+        Dim main As frmMain = MainWindowTests.Main
         main.GetCampaigns()
         Dim dt As DataTable = CType(main.dg.DataSource, DataTable)
         For i As Integer = 0 To dt.Rows.Count - 1
             If dt.Rows(i)("CampaignID") = intID Then main.dg.CurrentRowIndex = i : main.dg.Select(i)
         Next
-        strBoxButton = "Yes"
+        dlg.Answer = "Yes"
         main.btnDeleteCamp.PerformClick()
         Application.DoEvents()
 
-        Assert.Equal(1, intBoxes)
+        Assert.Equal("Are you sure you want to delete the selected campaigns?", dlg.LastText)
         Assert.Equal(0, clsDB.GetCampaign(intID).CampaignID)
     End Sub
 
@@ -216,7 +209,7 @@ Public Class CampaignTests
         Assert.Equal("The campaign has not been assigned to a group and cannot be sent.", wiz.lblSettingsGroup.Text)
         Click(wiz.btnSend)
 
-        Assert.Equal(1, intBoxes)
+        Assert.StartsWith("Your message is not assigned to any recipients.", dlg.LastText)
         Assert.True(wiz.Visible)
         Assert.False(Global.My.MyProject.Forms.frmMain.bwEmail.IsBusy)
     End Sub

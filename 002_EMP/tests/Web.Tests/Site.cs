@@ -2,8 +2,11 @@ using System;
 using System.Collections.Generic;
 using System.Diagnostics;
 using System.IO;
+using System.Linq;
 using System.Net;
 using System.Net.Http;
+using System.Xml.Linq;
+using Emp.Models;
 using Xunit;
 
 // The site as start-web.sh serves it (database stand-in, fastcgi-mono-server4, nginx), on its own ports
@@ -54,6 +57,16 @@ public class Site : IDisposable
         var f = new List<KeyValuePair<string, string>>();
         for (int i = 0; i < form.Length; i += 2) f.Add(new KeyValuePair<string, string>(form[i], form[i + 1]));
         return c.PostAsync(path, new FormUrlEncodedContent(f)).Result;
+    }
+
+    // The application's own data context on the site's database (Web.config's DefaultConnection), for the rows a test needs.
+    public static EmpDC Db()
+    {
+        var d = new DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory);
+        while (!File.Exists(Path.Combine(d.FullName, "src", "EMP", "Web.config"))) d = d.Parent;
+        var cs = XDocument.Load(Path.Combine(d.FullName, "src", "EMP", "Web.config")).Descendants("add")
+            .First(a => (string)a.Attribute("name") == "DefaultConnection").Attribute("connectionString").Value;
+        return new EmpDC(cs);
     }
 
     public static string Text(HttpResponseMessage r)

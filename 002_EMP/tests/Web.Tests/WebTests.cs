@@ -1,5 +1,8 @@
+using System;
+using System.Linq;
 using System.Net;
 using System.Net.Http;
+using Emp.Models;
 using Xunit;
 
 // One request per job of the web application (HomeController, WeixinController, WxapiController,
@@ -105,5 +108,184 @@ public class WebTests
     public void Weixin_Login_with_a_wrong_password_answers_ID_minus_1()
     {
         Assert.Equal("{\"ID\":-1}", Site.Text(site.Client().GetAsync("/Weixin/Login?uxm=" + Xm + "&pwd=x").Result));
+    }
+
+    static string U(string s) { return Uri.EscapeDataString(s); }
+
+    static 文件 NewFile(string lb)
+    {
+        var db = Site.Db();
+        var f = new 文件 { gz = 11, 编号 = "W" + Guid.NewGuid().ToString("N").Substring(0, 8), 日期 = DateTime.Today, 类别 = lb,
+            名称 = "测试", 签批日期 = DateTime.Today, 分子简称 = "总部" };
+        db.文件.InsertOnSubmit(f);
+        db.SubmitChanges();
+        return f;
+    }
+
+    static 附件 NewAttachment()
+    {
+        var db = Site.Db();
+        var a = new 附件 { 表 = "文件", ri = NewFile("通知").ID, 序 = 1, 名称 = "a.txt", 日期 = DateTime.Today, 大小 = 3, 文件 = new byte[] { 1, 2, 0 } };
+        db.附件.InsertOnSubmit(a);
+        db.SubmitChanges();
+        return a;
+    }
+
+    [Fact]
+    public void WenJian_lists_signed_notices()
+    {
+        var f = NewFile("通知");
+        Assert.Contains(f.编号, Site.Text(site.Client().GetAsync("/Weixin/WenJian?lb=tz").Result));
+    }
+
+    [Fact]
+    public void WenJian2_lists_the_files_sent_to_a_staff_member()
+    {
+        var f = NewFile("制度");
+        var db = Site.Db();
+        db.文员.InsertOnSubmit(new 文员 { 文件ID = f.ID, 职员ID = 2 });
+        db.SubmitChanges();
+        Assert.Contains(f.编号, Site.Text(site.Client().GetAsync("/Weixin/WenJian2?lb=wj&yi=2").Result));
+        Assert.DoesNotContain(f.编号, Site.Text(site.Client().GetAsync("/Weixin/WenJian2?lb=wj&yi=3").Result));
+    }
+
+    [Fact]
+    public void Weixin_FuJian_lists_a_documents_attachments()
+    {
+        var a = NewAttachment();
+        Assert.Contains("\"mc\":\"a.txt\"", Site.Text(site.Client().GetAsync("/Weixin/FuJian?gz=11&di=" + a.ri).Result));
+    }
+
+    [Fact]
+    public void Weixin_FuJianA_gives_the_bytes()
+    {
+        var a = NewAttachment();
+        Assert.Equal(new byte[] { 1, 2, 0 }, site.Client().GetAsync("/Weixin/FuJianA?id=" + a.ID).Result.Content.ReadAsByteArrayAsync().Result);
+    }
+
+    [Fact]
+    public void Talraria_FuJian_lists_a_documents_attachments()
+    {
+        var a = NewAttachment();
+        Assert.StartsWith("附件:[{\"ID\":" + a.ID, Site.Text(site.Client().GetAsync("/Talraria.asmx/FuJian?gz=11&di=" + a.ri).Result));
+    }
+
+    [Fact]
+    public void Talraria_FuJianA_gives_the_bytes()
+    {
+        var a = NewAttachment();
+        Assert.Equal(new byte[] { 1, 2, 0 }, site.Client().GetAsync("/Talraria.asmx/FuJianA?id=" + a.ID).Result.Content.ReadAsByteArrayAsync().Result);
+    }
+
+    [Fact]
+    public void WorkTree_gives_the_roots_then_the_children()
+    {
+        var c = site.Client();
+        Assert.Contains("{\"id\":\"01\",\"text\":\"行政\",\"state\":\"closed\"}", Site.Text(Site.Post(c, "/Home/WorkTree")));
+        Assert.Contains("{\"id\":\"0101\",\"text\":\"文件\",\"state\":\"open\"}", Site.Text(Site.Post(c, "/Home/WorkTree", "ID", "01")));
+    }
+
+    [Fact]
+    public void WorkTree2_gives_the_whole_tree()
+    {
+        Assert.Contains("{\"id\":\"01\",\"text\":\"行政\",\"children\":[{\"id\":\"0101\",\"text\":\"文件\"}", Site.Text(site.Client().GetAsync("/Home/WorkTree2").Result));
+    }
+
+    [Fact]
+    public void rTrZg_gives_a_units_staff()
+    {
+        Assert.Contains("\"text\":\"李四\",\"state\":\"open\"", Site.Text(Site.Post(site.Client(), "/Home/rTrZg", "ID", "0101")));
+    }
+
+    [Fact]
+    public void rGw_gives_the_positions_of_the_signed_in_staff_member()
+    {
+        var r = Site.Text(Site.Post(SignedIn(), "/Home/rGw"));
+        Assert.Contains("{\"gw\":\"经理\",\"bm\":\"办公室\",\"dw\":\"总部\",\"xh\":0}", r);
+        Assert.Contains("{\"gw\":\"项目经理\",\"bm\":\"工程部\",\"dw\":\"一分公司\",\"xh\":1}", r);
+    }
+
+    static 职员日志 NewLog()
+    {
+        var db = Site.Db();
+        var y = new 职员日志 { 职员ID = 1, 姓名 = Xm, 日期 = DateTime.Today, j上午 = "计划" };
+        db.职员日志.DeleteAllOnSubmit(db.职员日志.Where(a => a.职员ID == 1 && a.日期 == DateTime.Today));
+        db.职员日志.InsertOnSubmit(y);
+        db.SubmitChanges();
+        return y;
+    }
+
+    [Fact]
+    public void rZyRz_pages_the_staff_log_of_the_period()
+    {
+        var y = NewLog();
+        var r = Site.Text(Site.Post(SignedIn(), "/Home/rZyRz", "page", "1", "rows", "10"));
+        Assert.StartsWith("{\"total\":", r);
+        Assert.Contains("{\"ID\":" + y.ID + ",\"日期\":\"" + DateTime.Today.ToString("yyyy-MM-dd dddd", new System.Globalization.CultureInfo("zh-CN")) + "\"", r);
+    }
+
+    [Fact]
+    public void wZyRz_saves_the_days_entries()
+    {
+        var y = NewLog();
+        Assert.Equal("1", Site.Text(Site.Post(SignedIn(), "/Home/wZyRz", "ID", y.ID.ToString(), "j上午", "甲", "s上午", "乙", "j下午", "丙", "s下午", "丁")));
+        Assert.Equal("丁", Site.Db().职员日志.Single(a => a.ID == y.ID).s下午);
+    }
+
+    [Fact]
+    public void rJzPz_pages_the_vouchers()
+    {
+        var db = Site.Db();
+        for (int i = 0; i < 2; i++)
+            db.凭证.InsertOnSubmit(new 凭证 { gz = 46, 编号 = "P" + i, 日期 = DateTime.Today, 摘要 = "摘要" + i, 借方 = 10 });
+        db.SubmitChanges();
+        int n = db.凭证.Count();
+        var r = Site.Text(Site.Post(site.Client(), "/Home/rJzPz", "page", n.ToString(), "rows", "1"));
+        Assert.Equal("{\"total\":" + n + ",\"rows\":[{\"编号\":\"P1\",\"摘要\":\"摘要1\",\"借方\":10}]}", r);
+    }
+
+    string Call(string method, string query)
+    {
+        return Site.Text(site.Client().GetAsync("/Talraria.asmx/" + method + "?" + query).Result);
+    }
+
+    [Fact]
+    public void Talraria_Login_returns_the_staff_member()
+    {
+        Assert.StartsWith("职员:{\"ID\":1,\"姓名\":\"张三\",\"岗位\":\"经理\"", Call("Login", "uid=" + U(Xm) + "&pwd=" + Pw));
+    }
+
+    [Fact]
+    public void JueSe2_lists_the_other_positions()
+    {
+        Assert.Equal("角色:[{\"序号\":1,\"岗位\":\"项目经理\",\"部门\":\"工程部\",\"分子简称\":\"一分公司\",\"组织ID\":\"01\"}]", Call("JueSe2", "yi=1"));
+    }
+
+    static 单 NewSheet()
+    {
+        var db = Site.Db();
+        var d = new 单 { gz = 51, 编号 = "D" + Guid.NewGuid().ToString("N").Substring(0, 8), 日期 = DateTime.Today, 主题 = "差旅" };
+        db.单.InsertOnSubmit(d);
+        db.SubmitChanges();
+        db.单细.InsertOnSubmit(new 单细 { 单ID = d.ID, 序号 = 1, 资源编号 = "R1", 数量 = 2, 单价 = 3, 合价 = 6, 成本项 = "差旅费", 备注 = "车票" });
+        db.SubmitChanges();
+        return d;
+    }
+
+    [Fact]
+    public void DanJu_gives_the_header_row()
+    {
+        var d = NewSheet();
+        var r = Call("DanJu", "gz=51&di=" + d.ID);
+        Assert.StartsWith("单:[{", r);
+        Assert.Contains("\"编号\":\"" + d.编号 + "\"", r);
+    }
+
+    [Fact]
+    public void DanZi_gives_the_lines()
+    {
+        var d = NewSheet();
+        Assert.StartsWith("单子:[{\"ID\":", Call("DanZi", "gz=51&di=" + d.ID));
+        Assert.Contains("\"项目\":\"车票\",\"数量\":2,\"单价\":3,\"合价\":6,\"科目\":\"差旅费\"}]", Call("DanZi", "gz=51&di=" + d.ID));
     }
 }
