@@ -85,6 +85,31 @@ namespace DevComponents.DotNetBar
             Controls.Add(caption);
         }
 
+        int designWidth;
+
+        // on show: widen to fit every button (plain buttons take more room than the designer gave);
+        // beyond the room left in the panel the strip's overflow button holds the rest
+        protected override void OnVisibleChanged(EventArgs e)
+        {
+            base.OnVisibleChanged(e);
+            if (!Visible || Parent == null) return;
+            if (designWidth == 0) designWidth = Width;
+            int w = strip.Padding.Horizontal + 4, room = Parent.DisplayRectangle.Width - Parent.Padding.Horizontal;
+            foreach (Control c in Parent.Controls) if (c != this && c.Dock == DockStyle.Left) room -= c.Width;
+            foreach (ToolStripItem i in strip.Items)
+            {
+                if (!i.Available) continue;
+                if (i.TextImageRelation == TextImageRelation.ImageAboveText)
+                {
+                    // big button: as wide as its text or image, as tall as the bar
+                    i.AutoSize = false;
+                    i.Size = new Size(Math.Max(TextRenderer.MeasureText(i.Text ?? "", i.Font).Width, strip.ImageScalingSize.Width) + 12, strip.DisplayRectangle.Height - 2);
+                }
+                w += i.Width + i.Margin.Horizontal;
+            }
+            Width = Math.Max(designWidth, Math.Min(w, room));
+        }
+
         public ToolStripItemCollection Items => strip.Items;
         public bool AutoOverflowEnabled { get => strip.CanOverflow; set => strip.CanOverflow = value; }
         public bool AutoSizeItems { get; set; }

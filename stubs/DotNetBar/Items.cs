@@ -97,11 +97,7 @@ namespace DevComponents.DotNetBar
         public eImagePosition ImagePosition
         {
             get => TextImageRelation == TextImageRelation.ImageAboveText ? eImagePosition.Top : eImagePosition.Left;
-            set
-            {
-                TextImageRelation = value == eImagePosition.Top ? TextImageRelation.ImageAboveText : TextImageRelation.ImageBeforeText;
-                if (value == eImagePosition.Top) ImageScaling = ToolStripItemImageScaling.None;
-            }
+            set => TextImageRelation = value == eImagePosition.Top ? TextImageRelation.ImageAboveText : TextImageRelation.ImageBeforeText;
         }
 
         // draws attention to the button by blinking its background until StopPulse

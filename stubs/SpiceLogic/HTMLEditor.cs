@@ -70,12 +70,7 @@ namespace SpiceLogic.WinHTMLEditor
             protected override void InsertItem(int index, FactoryItem item)
             {
                 base.InsertItem(index, item);
-                if (owner.Toolbar1.Items[item.Name] is ToolStripButton b)
-                {
-                    b.Image = item.Image;
-                    b.ToolTipText = item.ToolTipText;
-                    if (item.Image != null) b.DisplayStyle = ToolStripItemDisplayStyle.Image;
-                }
+                if (owner.Toolbar1.Items[item.Name] is ToolStripButton b) { b.Image = item.Image; b.ToolTipText = item.ToolTipText; }
             }
         }
 

@@ -43,6 +43,7 @@ public class Site : IDisposable
     public void Dispose()
     {
         Sh("stop");
+        Directory.Delete(run, true);
     }
 
     // A browser of its own: cookies (the session) kept, redirects not followed.

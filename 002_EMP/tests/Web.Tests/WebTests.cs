@@ -210,18 +210,21 @@ public class WebTests
         var db = Site.Db();
         var y = new 职员日志 { 职员ID = 1, 姓名 = Xm, 日期 = DateTime.Today, j上午 = "计划" };
         db.职员日志.DeleteAllOnSubmit(db.职员日志.Where(a => a.职员ID == 1 && a.日期 == DateTime.Today));
+        db.SubmitChanges();
+        db = Site.Db();
         db.职员日志.InsertOnSubmit(y);
         db.SubmitChanges();
         return y;
     }
 
     [Fact]
-    public void rZyRz_pages_the_staff_log_of_the_period()
+    public void rZyRz_adds_the_coming_days_and_pages_the_staff_log_of_the_period()
     {
         var y = NewLog();
         var r = Site.Text(Site.Post(SignedIn(), "/Home/rZyRz", "page", "1", "rows", "10"));
         Assert.StartsWith("{\"total\":", r);
         Assert.Contains("{\"ID\":" + y.ID + ",\"日期\":\"" + DateTime.Today.ToString("yyyy-MM-dd dddd", new System.Globalization.CultureInfo("zh-CN")) + "\"", r);
+        Assert.True(Site.Db().职员日志.Any(a => a.职员ID == 1 && a.日期 == DateTime.Today.AddDays(4)));
     }
 
     [Fact]
@@ -241,7 +244,7 @@ public class WebTests
         db.SubmitChanges();
         int n = db.凭证.Count();
         var r = Site.Text(Site.Post(site.Client(), "/Home/rJzPz", "page", n.ToString(), "rows", "1"));
-        Assert.Equal("{\"total\":" + n + ",\"rows\":[{\"编号\":\"P1\",\"摘要\":\"摘要1\",\"借方\":10}]}", r);
+        Assert.Equal("{\"total\":" + n + ",\"rows\":[{\"编号\":\"P1\",\"摘要\":\"摘要1\",\"借方\":10.0000}]}", r);
     }
 
     string Call(string method, string query)
@@ -285,7 +288,8 @@ public class WebTests
     public void DanZi_gives_the_lines()
     {
         var d = NewSheet();
-        Assert.StartsWith("单子:[{\"ID\":", Call("DanZi", "gz=51&di=" + d.ID));
-        Assert.Contains("\"项目\":\"车票\",\"数量\":2,\"单价\":3,\"合价\":6,\"科目\":\"差旅费\"}]", Call("DanZi", "gz=51&di=" + d.ID));
+        var r = Call("DanZi", "gz=51&di=" + d.ID);
+        Assert.StartsWith("单子:[{\"ID\":", r);
+        Assert.Contains("\"项目\":\"车票\",\"数量\":2.0000,\"单价\":3.0000,\"合价\":6.0000,\"科目\":\"差旅费\"}]", r);
     }
 }

@@ -94,7 +94,9 @@ namespace Emp.Controllers
                 z.职员ID = yId;
                 z.姓名 = Session["yXm"].ToString();
                 z.日期 = b;
+                db.职员日志.InsertOnSubmit(z);
             }
+            db.SubmitChanges();
             DateTime d1 = Convert.ToDateTime(Session["d1"]);
             DateTime d2 = Convert.ToDateTime(Session["d2"]);
             int page = Convert.ToInt32(Request.Form["page"]);
