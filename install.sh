@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Installs the Debian packages the parts need (README: "Install"). Safe to run again.
 set -eu
-pkgs="mono-complete xvfb xauth libgdiplus cups-daemon"
+pkgs="mono-complete xvfb xauth libgdiplus cups-daemon mono-fastcgi-server4 nginx-light curl"
 missing=""
 for p in $pkgs; do dpkg -s "$p" >/dev/null 2>&1 || missing="$missing $p"; done
 if [ -n "$missing" ]; then
