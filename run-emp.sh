@@ -12,4 +12,4 @@ export MONO_IOMAP=all
 pgrep -x cupsd >/dev/null || cupsd   # the printer that print preview needs (install.sh)
 cd "$bin"
 if [ -n "${DISPLAY:-}" ]; then exec mono EMP.exe "$@"; fi
-exec xvfb-run -a -s "-screen 0 1280x1024x24" mono EMP.exe "$@"
+exec xvfb-run -a -s "-screen 0 1920x1080x24" mono EMP.exe "$@"

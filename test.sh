@@ -7,7 +7,8 @@ pgrep -x cupsd >/dev/null || cupsd   # the printer that print preview needs (ins
 export MONO_REGISTRY_PATH="${MONO_REGISTRY_PATH:-$PWD/.registry}"
 export LANG=C.UTF-8
 out=$(mktemp)
-xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test EMP.slnx -c Release 2>&1 | tee "$out"
+# a test that hangs (e.g. on a modal window) aborts the run after 5 minutes instead of blocking it
+xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test EMP.slnx -c Release --blame-hang-timeout 5m --blame-hang-dump-type none 2>&1 | tee "$out"
 rc=${PIPESTATUS[0]}
 p=0; f=0; s=0
 while read -r line; do

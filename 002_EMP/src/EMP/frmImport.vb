@@ -61,10 +61,10 @@ Public Class frmImport
         If ht.Type = DataGrid.HitTestType.ColumnHeader Then
             ' e is relative to the grid, so the group box and grid tops are added to Y to place
             ' the menu in form coordinates.
-            cmFieldChooser.Show(Me, New Point(e.X, e.Y + GroupBox1.Top + dg.Top))
             ' Menu_Click renames this column, so it must be stored before a menu item can be
             ' picked.
             columnClicked = ht.Column
+            cmFieldChooser.Show(Me, New Point(e.X, e.Y + GroupBox1.Top + dg.Top))
             dg.AutoScrollOffset = New Point(e.X, 0)
         End If
     End Sub

@@ -62,9 +62,9 @@ Public Class frmImportPaste
         If hti.Type = DataGrid.HitTestType.ColumnHeader Then
             ' The mouse position is relative to the grid, so the group box and grid tops are added
             ' to place the menu on the form.
-            cmFieldChooser.Show(Me, New Point(e.X, e.Y + GroupBox1.Top + dg.Top))
             ' Kept for Menu_Click, which renames this column.
             columnClicked = hti.Column
+            cmFieldChooser.Show(Me, New Point(e.X, e.Y + GroupBox1.Top + dg.Top))
             dg.AutoScrollOffset = New Point(e.X, 0)
         End If
     End Sub

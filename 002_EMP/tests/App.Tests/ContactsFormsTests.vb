@@ -7,11 +7,6 @@ Public Class ContactsFormsTests
 
     Private ReadOnly strStamp As String = Guid.NewGuid.ToString("N").Substring(0, 8)
 
-    Shared Sub New()
-        ' The campaign wizard refreshes the main window, which is made first, on the program's own database.
-        Dim f As frmMain = Global.My.MyProject.Forms.frmMain
-    End Sub
-
     Private Shared Sub Click(ByVal btn As Object)
         Application.DoEvents()
         btn.PerformClick()
@@ -179,24 +174,6 @@ Public Class ContactsFormsTests
         Assert.Equal("995", frm.txtPort.Text)
         Assert.Equal("Join", frm.txtSubscribeWords.Text)
         frm.Close()
-    End Sub
-
-    <Fact>
-    Public Sub PopTestLogsIn()
-        Using sink As New MailSink
-            Dim frm As New frmPOPSettings
-            frm.Show()
-            Application.DoEvents()
-            frm.txtServer.Text = "127.0.0.1"
-            frm.txtPort.Text = sink.PopPort
-            frm.txtUserName.Text = sink.User
-            frm.txtPassword.Text = sink.Password
-            Click(frm.btnTest)
-            Dim t As frmTest = Application.OpenForms.OfType(Of frmTest).Last
-            Assert.Equal("Connection successful!", t.lstResults.Items(0).Text)
-            t.Close()
-            frm.Close()
-        End Using
     End Sub
 
     ''' <summary>Points the POP settings at the sink and runs the check window in one mode.</summary>

@@ -13,6 +13,8 @@ Public MustInherit Class ScratchDatabase
     Friend ReadOnly dlg As New Dialogs
 
     Protected Sub New()
+        ' The main window is open first, as in the program; made once per process, it keeps the database it is made on: the program's own.
+        Dim f As frmMain = MainWindowTests.Main
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", strDir)
         clsDB = New Database
     End Sub

@@ -6,12 +6,14 @@ Imports System.Threading
 ''' <summary>
 ''' A small SMTP and POP3 server on 127.0.0.1 (random free ports) for the mail tests. SMTP takes AUTH PLAIN/LOGIN
 ''' against User/Password and keeps each message it accepts; POP3 logs in the same way and serves those messages.
+''' Recipients whose address starts with RefuseTo are refused (550).
 ''' </summary>
 Public Class MailSink
     Implements IDisposable
 
     Public User As String = "user"
     Public Password As String = "secret"
+    Public RefuseTo As String = Nothing
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Recipients As New List(Of String)
     Private ReadOnly smtp As New TcpListener(IPAddress.Loopback, 0)
@@ -102,15 +104,20 @@ Public Class MailSink
                     End If
                     w.WriteLine(If(LoginOk(u, p), "235 2.7.0 Authentication successful", "535 5.7.8 Username and Password not accepted"))
                 Case "RCPT"
-                    SyncLock Messages
-                        Recipients.Add(line.Substring(line.IndexOf("<") + 1).TrimEnd(">"c))
-                    End SyncLock
-                    w.WriteLine("250 OK")
+                    Dim strTo As String = line.Substring(line.IndexOf("<") + 1).TrimEnd(">"c)
+                    If RefuseTo IsNot Nothing AndAlso strTo.StartsWith(RefuseTo, StringComparison.OrdinalIgnoreCase) Then
+                        w.WriteLine("550 5.1.1 No such user")
+                    Else
+                        SyncLock Messages
+                            Recipients.Add(strTo)
+                        End SyncLock
+                        w.WriteLine("250 OK")
+                    End If
                 Case "DATA"
                     w.WriteLine("354 End data with <CR><LF>.<CR><LF>")
                     Dim sb As New StringBuilder
                     line = r.ReadLine()
-                    While line <> "."
+                    While line IsNot Nothing AndAlso line <> "."
                         sb.Append(If(line.StartsWith(".."), line.Substring(1), line)).Append(vbCrLf)
                         line = r.ReadLine()
                     End While

@@ -115,7 +115,9 @@ End Class
 
 ''' <summary>
 ''' Modal windows block the test: this timer answers each message box with Answer (keeping its text
-''' in LastText) and closes the print preview, keeping the report it showed.
+''' in LastText; a box without that button is closed, so the test fails on LastText instead of hanging)
+''' and closes the print preview, keeping the report it showed. The forms' background workers report back
+''' on this thread, as under Application.Run (the test runner's context runs them on pool threads, beside the forms).
 ''' </summary>
 Friend Class Dialogs
     Implements IDisposable
@@ -126,6 +128,9 @@ Friend Class Dialogs
     Public Previewed As System.Drawing.Printing.PrintDocument
 
     Public Sub New()
+        If Not TypeOf Threading.SynchronizationContext.Current Is WindowsFormsSynchronizationContext Then
+            Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
+        End If
         tmr.Start()
     End Sub
 
@@ -140,7 +145,7 @@ Friend Class Dialogs
                 f.Close()
                 Exit Sub
             End If
-            If f.GetType.Name = "MessageBoxForm" Then
+            If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
                 LastText = CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
                 For Each c As Control In f.Controls
                     If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = Answer Then
@@ -148,6 +153,8 @@ Friend Class Dialogs
                         Exit Sub
                     End If
                 Next
+                f.Close()
+                Exit Sub
             End If
         Next
     End Sub

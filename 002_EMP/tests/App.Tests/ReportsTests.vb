@@ -1,12 +1,11 @@
-Imports System.Net
-Imports System.Net.Sockets
-
 ' The Statistics tab's reports, each on one campaign that frmMain sent to an SMTP sink on 127.0.0.1.
 Public Class ReportsTests
     Implements IDisposable
 
     Private Shared intCampaign As Integer
     Private Shared strStamp As String
+    ''' <summary>Takes every message and refuses recipients named fail.*.</summary>
+    Private Shared ReadOnly sink As New MailSink With {.RefuseTo = "fail."}
     Private ReadOnly dlg As New Dialogs
 
     Public Sub New()
@@ -21,45 +20,6 @@ Public Class ReportsTests
         Return strWho & "." & strStamp & "@example.test"
     End Function
 
-    ''' <summary>A sink that takes every message and refuses recipients named fail.*.</summary>
-    Private Shared Function StartSink() As Integer
-        Dim lsn As New TcpListener(IPAddress.Loopback, 0)
-        lsn.Start()
-        Dim th As New Threading.Thread(
-            Sub()
-                Do
-                    Dim cl As TcpClient = lsn.AcceptTcpClient()
-                    Threading.ThreadPool.QueueUserWorkItem(Sub() Serve(cl))
-                Loop
-            End Sub)
-        th.IsBackground = True
-        th.Start()
-        Return CType(lsn.LocalEndpoint, IPEndPoint).Port
-    End Function
-
-    Private Shared Sub Serve(ByVal cl As TcpClient)
-        Using r As New IO.StreamReader(cl.GetStream), w As New IO.StreamWriter(cl.GetStream)
-            w.AutoFlush = True : w.NewLine = vbCrLf
-            w.WriteLine("220 sink")
-            Dim strLine As String = r.ReadLine()
-            Do While strLine IsNot Nothing
-                Dim strCmd As String = strLine.ToUpper
-                If strCmd.StartsWith("QUIT") Then w.WriteLine("221 bye") : Exit Do
-                If strCmd.StartsWith("RCPT") AndAlso strCmd.Contains("FAIL.") Then
-                    w.WriteLine("550 no such user")
-                ElseIf strCmd.StartsWith("DATA") Then
-                    w.WriteLine("354 go on")
-                    Do While r.ReadLine() <> "." : Loop
-                    w.WriteLine("250 queued")
-                Else
-                    w.WriteLine("250 ok")
-                End If
-                strLine = r.ReadLine()
-            Loop
-        End Using
-        cl.Close()
-    End Sub
-
     ''' <summary>
     ''' A group of four, a campaign with one message to it, sent by frmMain through the sink; then
     ''' one address bounces and one unsubscribes, as the bounce and unsubscribe checks record them.
@@ -70,7 +30,7 @@ Public Class ReportsTests
 
         Dim s As Settings = clsDB.GetSettings
         s.SMTPServer = "127.0.0.1"
-        s.SMTPPort = StartSink()
+        s.SMTPPort = sink.SmtpPort
         s.SMTPAuthRequired = False
         s.SMTPSSL = False
         s.SMTPTLS = False
