@@ -214,4 +214,43 @@ Public Class CampaignTests
         Assert.False(Global.My.MyProject.Forms.frmMain.bwEmail.IsBusy)
     End Sub
 
+    <Fact>
+    Public Sub SchedulerSendsCampaignWhenDue()
+        Using sink As New MailSink
+            Dim s As Settings = clsDB.GetSettings
+            s.SMTPServer = "127.0.0.1" : s.SMTPPort = sink.SmtpPort : s.SMTPTimeout = 10
+            s.SMTPAuthRequired = False : s.SMTPSSL = False : s.SMTPTLS = False
+            s.SenderEmail = "sender@example.test" : s.SenderName = "Sender"
+            clsDB.UpdateSMTPSettings(s)
+            Dim q As New Quota
+            q.EmailService = "Other" : q.IsQuota = False
+            Dim wiz As frmCampaignWiz = CreateCampaign(NewGroupWithContact())
+            Dim strAttach As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "emp", "Attachments")
+            Directory.CreateDirectory(strAttach)
+            File.WriteAllText(Path.Combine(strAttach, "price list.pdf"), "prices")
+
+            ' schedule it a minute ago, as the wizard's schedule dialog saves it
+            Dim dtDue As Date = Now.AddMinutes(-1)
+            Dim frm As New frmSchedule
+            frm.CampaignID = wiz.CampaignID
+            frm.LoadSchedule()
+            frm.Show()
+            frm.chkSchedule.Checked = True
+            frm.calDay.SetDate(dtDue.Date)
+            frm.dpTime.Value = dtDue
+            Click(frm.btnSave)
+
+            Assert.True(clsDB.CheckForScheduled)
+            Dim f As frmMain = MainWindowTests.Main
+            ' the scheduler's tick
+            GetType(frmMain).GetMethod("tmrScheduled_Elapsed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, Nothing})
+
+            Assert.Equal({strStamp & "@example.test"}, sink.Recipients.ToArray)
+            Assert.Equal("News for Ann", sink.Message(0).Subject)
+            Assert.Equal("price list.pdf", sink.Message(0).Attachments.Single.ContentDisposition.FileName)
+            ' a one-off schedule is removed after its run
+            Assert.False(clsDB.CheckForScheduled)
+        End Using
+    End Sub
+
 End Class
