@@ -550,7 +550,7 @@ clean:
 
     ''' <summary>
     ''' A scheduled run (RunCampaign.Run) sends each saved message here, on the UI thread, through the
-    ''' same sender as Send Now; its progress reaches bwEmail's handlers.
+    ''' same sender as Send Now; its progress reaches the activity window.
     ''' </summary>
     Public Sub SendSavedMessage(ByVal intSavedMessageID As Integer, ByVal intCampaignID As Integer)
         MS = New MailSender
@@ -559,7 +559,10 @@ clean:
         MS.MessagesBetweenInterval = intMsgNum
         MS.SavedMessageID = intSavedMessageID
         MS.CampaignID = intCampaignID
-        MS.SendSavedMessage(bwEmail, New System.ComponentModel.DoWorkEventArgs(intCampaignID))
+        ' a worker of its own (bwEmail may have finished a run already), reporting to bwEmail's handler
+        Dim bw As New System.ComponentModel.BackgroundWorker With {.WorkerReportsProgress = True}
+        AddHandler bw.ProgressChanged, AddressOf bwEmail_ProgressChanged
+        MS.SendSavedMessage(bw, New System.ComponentModel.DoWorkEventArgs(intCampaignID))
         Me.frmQConfig = Nothing
     End Sub
 
