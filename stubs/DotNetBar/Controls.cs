@@ -43,6 +43,15 @@ namespace DevComponents.DotNetBar
             get => tooltip;
             set { tooltip = value; (tip = tip ?? new ToolTip()).SetToolTip(this, value); }
         }
+
+        // Mono leaves out a caption taller than the button's inner area; ButtonX draws it clipped
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            base.OnPaint(e);
+            if (TextRenderer.MeasureText(Text, Font).Height > ClientSize.Height - 8)
+                TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, Enabled ? ForeColor : SystemColors.GrayText,
+                    TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter | TextFormatFlags.SingleLine);
+        }
     }
 
     // DotNetBar labels take text markup (<b>, <font ...>); shown here as plain text

@@ -64,7 +64,11 @@ Namespace System.Windows.Forms
             Else
                 ' a local path, with backslashes or as a file: URL
                 If u IsNot Nothing AndAlso u.IsFile Then urlString = u.LocalPath
-                Load(New Uri("file://" & urlString.Replace("\", "/")), File.ReadAllText(urlString))
+                urlString = urlString.Replace("\", "/")
+                ' a page that frames another local page (the preview page) shows the framed page, as a browser would
+                Dim framed As Match = Regex.Match(File.ReadAllText(urlString), "<i?frame\s[^>]*src=""([^"":]+)""", RegexOptions.IgnoreCase)
+                If framed.Success Then urlString = Path.Combine(Path.GetDirectoryName(urlString), framed.Groups(1).Value)
+                Load(New Uri("file://" & urlString), File.ReadAllText(urlString))
             End If
         End Sub
 

@@ -10,6 +10,11 @@ Partial Public Class frmMain
         ' The grid is unbound before its styles are cleared, and callers rebind only after the new
         ' style is in place, as GetCampaigns does.
         dg.DataSource = Nothing
+        ' Mono's grid keeps the last style current while it is unbound and reuses it on the next
+        ' "Data" table unless its name differs; the old style is renamed so the new one is taken.
+        For Each oldStyle As DataGridTableStyle In dg.TableStyles
+            oldStyle.MappingName = ""
+        Next
         dg.TableStyles.Clear()
         Dim ts As New DataGridTableStyle()
 
