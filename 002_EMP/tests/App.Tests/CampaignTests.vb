@@ -214,21 +214,10 @@ Public Class CampaignTests
         Assert.False(Global.My.MyProject.Forms.frmMain.bwEmail.IsBusy)
     End Sub
 
-    ''' <summary>The program's outgoing mail settings pointing at the sink, with no quota.</summary>
-    Private Sub SendThrough(ByVal sink As MailSink)
-        Dim s As Settings = clsDB.GetSettings
-        s.SMTPServer = "127.0.0.1" : s.SMTPPort = sink.SmtpPort : s.SMTPTimeout = 10
-        s.SMTPAuthRequired = False : s.SMTPSSL = False : s.SMTPTLS = False
-        s.SenderEmail = "sender@example.test" : s.SenderName = "Sender"
-        clsDB.UpdateSMTPSettings(s)
-        Dim q As New Quota
-        q.EmailService = "Other" : q.IsQuota = False
-    End Sub
-
     <Fact>
     Public Sub TestSendGoesToEachAddressAndRefusesAnInvalidOne()
         Using sink As New MailSink
-            SendThrough(sink)
+            sink.SendHere()
             Dim wiz As frmCampaignWiz = CreateCampaign(NewGroupWithContact())
             wiz.txtTestEmail.Text = "a@example.test,b@example.test"
             Click(wiz.btnTest)
@@ -245,7 +234,7 @@ Public Class CampaignTests
     <Fact>
     Public Sub SchedulerSendsCampaignWhenDue()
         Using sink As New MailSink
-            SendThrough(sink)
+            sink.SendHere()
             Dim wiz As frmCampaignWiz = CreateCampaign(NewGroupWithContact())
             Dim strAttach As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "emp", "Attachments")
             Directory.CreateDirectory(strAttach)

@@ -41,6 +41,18 @@ Public Class MailSink
         End Get
     End Property
 
+    ''' <summary>Points the program's outgoing mail settings at this sink (no login), with no send quota.</summary>
+    Public Sub SendHere()
+        Dim clsDB As New Database
+        Dim s As Settings = clsDB.GetSettings
+        s.SMTPServer = "127.0.0.1" : s.SMTPPort = SmtpPort : s.SMTPTimeout = 10
+        s.SMTPAuthRequired = False : s.SMTPSSL = False : s.SMTPTLS = False
+        s.SenderEmail = "sender@example.test" : s.SenderName = "Sender"
+        clsDB.UpdateSMTPSettings(s)
+        Dim q As New Quota
+        q.EmailService = "Other" : q.IsQuota = False
+    End Sub
+
     ''' <summary>The accepted message at index, parsed.</summary>
     Public Function Message(ByVal i As Integer) As MimeKit.MimeMessage
         SyncLock Messages

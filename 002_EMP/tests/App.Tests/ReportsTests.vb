@@ -28,19 +28,7 @@ Public Class ReportsTests
         Dim clsDB As New Database
         strStamp = Guid.NewGuid.ToString("N").Substring(0, 8)
 
-        Dim s As Settings = clsDB.GetSettings
-        s.SMTPServer = "127.0.0.1"
-        s.SMTPPort = sink.SmtpPort
-        s.SMTPAuthRequired = False
-        s.SMTPSSL = False
-        s.SMTPTLS = False
-        s.SMTPTimeout = 10
-        s.SenderEmail = "sender@example.test"
-        s.SenderName = "Sender"
-        clsDB.UpdateSMTPSettings(s)
-        Dim q As New Quota
-        q.EmailService = "Other"
-        q.IsQuota = False
+        sink.SendHere()
 
         clsDB.SaveGroup(-1, "Reports " & strStamp)
         Dim g As Group = clsDB.GetGroupByName("Reports " & strStamp)
