@@ -279,7 +279,7 @@ namespace Emp
                             };
                         break;
 
-                    case "计划资金":
+                    case "资金计划":
                         r = from a in db.计划资金
                             where a.单ID == di
                             select new { 

@@ -3,6 +3,7 @@ using System.Linq;
 using System.Net;
 using System.Net.Http;
 using Emp.Models;
+using Newtonsoft.Json.Linq;
 using Xunit;
 
 // One request per job of the web application (HomeController, WeixinController, WxapiController,
@@ -13,10 +14,10 @@ public class WebTests
     readonly Site site;
     public WebTests(Site site) { this.site = site; }
 
-    HttpClient SignedIn()
+    HttpClient SignedIn(string xm = Xm)
     {
         var c = site.Client();
-        var r = Site.Post(c, "/Account/Login", "UserName", Xm, "Password", Pw);
+        var r = Site.Post(c, "/Account/Login", "UserName", xm, "Password", Pw);
         Assert.Equal(HttpStatusCode.Redirect, r.StatusCode);
         return c;
     }
@@ -62,9 +63,11 @@ public class WebTests
     }
 
     [Fact]
-    public void GwUpdate_answers_1()
+    public void GwUpdate_switches_the_position_First_shows()
     {
-        Assert.Equal("1", Site.Text(Site.Post(site.Client(), "/Home/GwUpdate", "GwMc", "经理", "BmMc", "办公室", "DwJc", "一公司")));
+        var c = site.Client();
+        Assert.Equal("1", Site.Text(Site.Post(c, "/Home/GwUpdate", "GwMc", "项目经理", "BmMc", "工程部", "DwJc", "一分公司")));
+        Assert.Contains("<input name=\"GwMc\" value=\"项目经理\" />", Site.Text(c.GetAsync("/Home/First").Result));
     }
 
     [Fact]
@@ -198,6 +201,18 @@ public class WebTests
     }
 
     [Fact]
+    public void rTrZg_gives_each_node_under_a_unit_its_own_id()
+    {
+        var db = Site.Db();
+        var g = new 工程 { gz = 21, 编号 = "G1", 日期 = DateTime.Today, 简称 = "一号楼", 分子ID = "0101" };
+        db.工程.InsertOnSubmit(g);
+        db.SubmitChanges();
+        var ids = JArray.Parse(Site.Text(Site.Post(site.Client(), "/Home/rTrZg", "ID", "0101"))).Select(x => (string)x["id"]).ToList();
+        Assert.Contains("0101." + g.ID, ids);
+        Assert.Equal(ids.Count, ids.Distinct().Count());
+    }
+
+    [Fact]
     public void rGw_gives_the_positions_of_the_signed_in_staff_member()
     {
         var r = Site.Text(Site.Post(SignedIn(), "/Home/rGw"));
@@ -225,6 +240,13 @@ public class WebTests
         Assert.StartsWith("{\"total\":", r);
         Assert.Contains("{\"ID\":" + y.ID + ",\"日期\":\"" + DateTime.Today.ToString("yyyy-MM-dd dddd", new System.Globalization.CultureInfo("zh-CN")) + "\"", r);
         Assert.True(Site.Db().职员日志.Any(a => a.职员ID == 1 && a.日期 == DateTime.Today.AddDays(4)));
+    }
+
+    [Fact]
+    public void rZyRz_opens_a_seed_users_staff_log()
+    {
+        var r = Site.Text(Site.Post(SignedIn("王五"), "/Home/rZyRz", "page", "1", "rows", "10"));
+        Assert.Contains("\"日期\":\"" + DateTime.Today.ToString("yyyy-MM-dd dddd", new System.Globalization.CultureInfo("zh-CN")) + "\",\"姓名\":\"王五\"", r);
     }
 
     [Fact]
@@ -291,5 +313,17 @@ public class WebTests
         var r = Call("DanZi", "gz=51&di=" + d.ID);
         Assert.StartsWith("单子:[{\"ID\":", r);
         Assert.Contains("\"项目\":\"车票\",\"数量\":2.0000,\"单价\":3.0000,\"合价\":6.0000,\"科目\":\"差旅费\"}]", r);
+    }
+
+    [Fact]
+    public void DanZi_gives_a_funding_plans_lines()
+    {
+        var db = Site.Db();
+        var z = new 资金计划 { gz = 41, 单位简称 = "总部", 编号 = "Z" + Guid.NewGuid().ToString("N").Substring(0, 8), 日期 = DateTime.Today };
+        db.资金计划.InsertOnSubmit(z);
+        db.SubmitChanges();
+        db.计划资金.InsertOnSubmit(new 计划资金 { 单ID = z.ID, 序号 = 1, 项目 = "材料款", 主题 = "三月", 计划付款 = 5 });
+        db.SubmitChanges();
+        Assert.Contains("\"项目\":\"材料款 三月\"", Call("DanZi", "gz=41&di=" + z.ID));
     }
 }

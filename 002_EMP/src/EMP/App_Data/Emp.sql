@@ -1735,7 +1735,7 @@ UNION ALL
 SELECT gz, ID, 编号, 日期, 经办人, 部门, NULL, NULL, NULL, 合价, NULL, NULL, 签批日期, 待签, 待签岗位 FROM dbo.[材料计划]
 GO
 -- Unit tree of organisation @z: units (zg 0), their projects open between @d1 and @d3 (zg 1), their staff (zg 2).
--- A node's ID is its parent's ID, '.', its own key.
+-- A node's ID is its parent's ID, '.' (a project) or '-' (a staff member), its own key.
 CREATE FUNCTION dbo.DwGc(@z varchar(20), @d1 smalldatetime, @d3 smalldatetime) RETURNS TABLE AS RETURN (
   SELECT CAST(NULL AS varchar(20)) AS PID, CAST(f.分子ID AS varchar(31)) AS ID, f.简称 AS 名称,
     CAST((SELECT COUNT(*) FROM dbo.工程 g WHERE g.分子ID = f.分子ID) AS int) AS 展开, CAST(0 AS int) AS zg
@@ -1747,7 +1747,7 @@ CREATE FUNCTION dbo.DwGc(@z varchar(20), @d1 smalldatetime, @d3 smalldatetime) R
   WHERE f.组织ID = @z AND (g.开工日期 IS NULL OR g.开工日期 <= @d3) AND (g.竣工日期 IS NULL OR g.竣工日期 >= @d1)
   UNION ALL
   SELECT CAST(ISNULL(y.分子ID + '.' + CONVERT(varchar(10), y.工程ID), y.分子ID) AS varchar(20)),
-    CAST(ISNULL(y.分子ID + '.' + CONVERT(varchar(10), y.工程ID), y.分子ID) + '.' + CONVERT(varchar(10), y.ID) AS varchar(31)), y.姓名,
+    CAST(ISNULL(y.分子ID + '.' + CONVERT(varchar(10), y.工程ID), y.分子ID) + '-' + CONVERT(varchar(10), y.ID) AS varchar(31)), y.姓名,
     CAST(0 AS int), CAST(2 AS int)
   FROM dbo.职员 y JOIN dbo.分子 f ON f.分子ID = y.分子ID WHERE f.组织ID = @z
 )
@@ -1891,6 +1891,7 @@ CREATE FUNCTION dbo.QianDan(@gw nvarchar(10), @xm nvarchar(4), @dw nvarchar(10),
 GO
 -- Rows a new install needs: settings, the unit tree, departments and positions, staff who can sign in (password 123),
 -- the work-type tree (工作: i is the work type gz, 表 its header table) and the approval flows of 文件 and 费用单.
+-- Each staff member's first log day (职员日志) is the install's day: the staff log (Home/rZyRz) goes on from the newest.
 INSERT INTO dbo.环境 (ID, 注册单位) VALUES (1, N'演示公司')
 INSERT INTO dbo.分子 (zi, 分子ID, 简称, 名称, 组织ID) VALUES (1, '0101', N'总部', N'总部', '01'), (2, '0102', N'一分公司', N'第一分公司', '01')
 INSERT INTO dbo.部门 (名称, 分子ID) VALUES (N'办公室', '0101'), (N'财务部', '0101'), (N'工程部', '0102')
@@ -1899,6 +1900,7 @@ INSERT INTO dbo.职员 (姓名, PW, 手机, 岗位, 部门, 分子ID, 分子简�
   (N'张三', '123', NULL, N'经理', N'办公室', '0101', N'总部', '01'),
   (N'李四', '123', NULL, N'办公室主任', N'办公室', '0101', N'总部', '01'),
   (N'王五', '123', NULL, N'会计', N'财务部', '0101', N'总部', '01')
+INSERT INTO dbo.职员日志 (日期, 职员ID, 姓名) SELECT CONVERT(smalldatetime, CONVERT(char(10), GETDATE(), 120), 120), ID, 姓名 FROM dbo.职员
 INSERT INTO dbo.职员岗位 (姓名, 序号, 岗位, zi, 职员ID, 分子ID, 分子简称, 部门, 组织ID, 组织名称, 开资) VALUES
   (N'张三', 1, N'项目经理', 2, 1, '0102', N'一分公司', N'工程部', '01', N'集团', 0)
 INSERT INTO dbo.账套 (ID, 名称, 分子ID) VALUES (1, N'总部账套', '0101')
