@@ -5,6 +5,10 @@ namespace Chilkat
 {
     public partial class MailMan
     {
+        // The UIDL listing taken by CopyMail: message numbers don't change within a POP3 session, and a
+        // listing asked for after a deletion leaves the deleted message out.
+        IList<string> popUids;
+
         // Reads every message of the mailbox and leaves them there; null when the mailbox cannot be read.
         // The session stays open for DeleteEmail until Pop3EndSession.
         public EmailBundle CopyMail()
@@ -13,7 +17,7 @@ namespace Chilkat
             Run("CopyMail", l =>
             {
                 var client = Pop3Connect(l);
-                var uids = client.GetMessageUids();
+                var uids = popUids = client.GetMessageUids();
                 var b = new EmailBundle();
                 for (int i = 0; i < client.Count; i++)
                 {
@@ -32,7 +36,7 @@ namespace Chilkat
         public bool DeleteEmail(Email email) => Run("DeleteEmail", l =>
         {
             var client = Pop3Connect(l);
-            int i = client.GetMessageUids().IndexOf(email.Uidl);
+            int i = (popUids ?? client.GetMessageUids()).IndexOf(email.Uidl);
             if (i < 0) return false;
             client.DeleteMessage(i);
             return true;

@@ -159,6 +159,7 @@ namespace Chilkat
             try { if (pop != null && pop.IsConnected) pop.Disconnect(true); } catch (Exception) { }
             pop?.Dispose();
             pop = null;
+            popUids = null;
             return true;
         }
 

@@ -129,11 +129,24 @@ Namespace System.Windows.Forms
                 Case "SelectAll"
                     mBrowser.SelectAll()
                 Case "Copy"
-                    mBrowser.Copy()
+                    ' what a browser copies: the text it shows for the selected HTML
+                    If mBrowser.SelectionLength > 0 Then Clipboard.SetText(PageText(mBrowser.SelectedText))
                 Case Else
                     Return False
             End Select
             Return True
+        End Function
+
+        ''' <summary>
+        ''' The text a browser shows for the HTML: no tags, comments, head, scripts or styles; white space folded,
+        ''' entities decoded, and a line break where a line (&lt;br&gt;) or a block (paragraph, heading, list item...) ends.
+        ''' </summary>
+        Private Shared Function PageText(ByVal html As String) As String
+            Dim s As String = Regex.Replace(html, "<!--.*?-->|<(head|script|style|title)\b.*?</\1\s*>", "", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            s = Regex.Replace(s, "\s+", " ")
+            s = Regex.Replace(s, "<br\b[^>]*>|</(p|div|h[1-6]|li|dt|dd|tr|table|ul|ol|dl|blockquote|pre|address|center|form)\s*>|<hr\b[^>]*>", vbCrLf, RegexOptions.IgnoreCase)
+            s = Net.WebUtility.HtmlDecode(Regex.Replace(s, "<[^>]*>", ""))
+            Return Regex.Replace(s, " *\r\n *", vbCrLf).Trim()
         End Function
 
         Public ReadOnly Property Images As List(Of HtmlElement)

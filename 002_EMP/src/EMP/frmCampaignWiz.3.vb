@@ -399,11 +399,11 @@ Partial Public Class frmCampaignWiz
         Return strCharset.Substring(intStart + 1, intEnd - intStart - 1)
     End Function
     Private Sub insertPersonal(ByVal sender As Object, ByVal e As System.EventArgs) Handles b.Click
-        SetSelectedHTML("###" & CType(sender, ButtonItem).Text & "###")
+        SetSelectedHTML("###" & CType(sender, ButtonItem).Text.ToUpper() & "###")
     End Sub
     ''' <summary>
-    ''' Unlike the body tag, the column name is uppercased and always appended at the end of the
-    ''' subject. "City" gives ###CITY### here but ###City### in the HTML.
+    ''' As in the body tag, the column name is uppercased, the form the senders replace; here it is
+    ''' always appended at the end of the subject. "City" gives ###CITY###.
     ''' </summary>
     Private Sub insertPersonalSubject(ByVal sender As Object, ByVal e As System.EventArgs) Handles b2.Click
         Dim b2 As ButtonItem = CType(sender, ButtonItem)
@@ -432,7 +432,7 @@ Partial Public Class frmCampaignWiz
         'prompt for file
         fdAttach.Filter = "All Files(*.*)|*.*"
         fdAttach.Title = "Add Attachment"
-        fdAttach.ShowDialog()
+        If fdAttach.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         'copy file to attachments path
         If Not Directory.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\emp\Attachments\") Then

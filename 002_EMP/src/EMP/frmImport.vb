@@ -285,6 +285,14 @@ Public Class frmImport
         Dim iContactCount As Integer = 0
         Cursor = Cursors.WaitCursor
         clsDB.BatchMode = True
+        ' With "Ignore contacts that already exist in this group." ticked, a row whose address the
+        ' group already holds is not imported.
+        Dim arrExisting As New ArrayList
+        If chkIgnore.Checked AndAlso dtContacts.Columns.Contains("Email") Then
+            For Each drExisting As DataRow In clsDB.GetContacts(groupNum).Tables(0).Rows
+                arrExisting.Add(LCase(drExisting("Email").ToString))
+            Next
+        End If
         If clsVersionInfo.AccessDB Then
             '---Microsoft Access database ----------------------------------------
             '---First, make sure there are actually records to insert---
@@ -364,6 +372,7 @@ Public Class frmImport
                 End If
             End If
             For Each row As DataRow In dtContacts.Rows()
+                If arrExisting.Count > 0 AndAlso arrExisting.Contains(LCase(row("Email").ToString)) Then Continue For
                 ' GroupID is written into the source row so the column copy below picks it up like
                 ' any mapped field.
                 row("GroupID") = groupNum
@@ -474,6 +483,7 @@ Public Class frmImport
                 End If
             End If
             For Each row As DataRow In dtContacts.Rows()
+                If arrExisting.Count > 0 AndAlso arrExisting.Contains(LCase(row("Email").ToString)) Then Continue For
                 row("GroupID") = groupNum
                 rDataRow = dscontacts.Tables("Contacts").NewRow
                 For Each rowx As DataColumn In dscontacts.Tables("Contacts").Columns

@@ -534,13 +534,14 @@ Public Class frmImportPaste
         strDelimRow = txtEmails.Lines(0).Split(ControlChars.Tab)
 
         ' The first line is split above but overwritten below: every line, including any header
-        ' line, becomes a data row, and earlier mappings are lost. A trailing newline adds a final
-        ' empty line, which becomes a row with one empty cell.
+        ' line, becomes a data row, and earlier mappings are lost. An empty line, such as the one
+        ' after a trailing newline, is no contact and is skipped.
         dtContacts.Rows.Clear()
         dtContacts.Columns.Clear()
 
         ' Read each row
         For Each strTempResults In txtEmails.Lines
+            If strTempResults = "" Then Continue For
 
             ' Populate the Data Row with values
             dr = dtContacts.NewRow

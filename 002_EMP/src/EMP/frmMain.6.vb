@@ -49,14 +49,15 @@ Partial Public Class frmMain
             If dtLastRun < dtStartDateAndTime Then
                 If Now >= dtStartDateAndTime Then
                     sBar.Text = "Running Scheduled Campaign # " & intID.ToString
-                    Dim RC As RunCampaign = New RunCampaign(intID)
-                    RC.Run()
-                    clsDB.WriteToErrorLog("Running campaign " & intID, "", "***INFORMATION***")
-                    ' A one-off campaign (RepeatEvery 0) is unscheduled right after its single
-                    ' run, so later ticks never see it again.
+                    ' A one-off campaign (RepeatEvery 0) is unscheduled as its single run starts
+                    ' (the send goes on in the background and saves the campaign as it read it), so
+                    ' later ticks never see it again.
                     If intRepeatEvery = 0 Then
                         clsDB.RemoveCampaignScheduled(intID)
                     End If
+                    Dim RC As RunCampaign = New RunCampaign(intID)
+                    RC.Run()
+                    clsDB.WriteToErrorLog("Running campaign " & intID, "", "***INFORMATION***")
                     sBar.Text = "Ready."
                 End If
             End If
@@ -109,27 +110,21 @@ Partial Public Class frmMain
                                 "Closing Email Marketing Pro will cause these campaigns not to run until next startup. " & _
                                 "Are you sure you want to close?", "Scheduled Campaigns", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
             ' MessageBox.Show returns a DialogResult. DialogResult.No and MsgBoxResult.No share
-            ' the value 7, so this comparison works. Answering No cancels running campaigns but
-            ' keeps the form open.
+            ' the value 7, so this comparison works. Answering No keeps the form open and changes
+            ' no campaign.
             If intRes = MsgBoxResult.No Then
-                Try
-                    clsDB.CancelRunningCampaigns()
-                Catch
-                    'something wrong but we don't care
-                End Try
                 ' Setting e.Cancel stops the form from closing.
                 e.Cancel = True
                 Exit Sub
             End If
-        Else
-            ' Any failure while cancelling campaigns is swallowed so that closing always goes
-            ' ahead.
-            Try
-                clsDB.CancelRunningCampaigns()
-            Catch
-                'again - too bad, closing...
-            End Try
         End If
+        ' Any failure while cancelling campaigns is swallowed so that closing always goes
+        ' ahead.
+        Try
+            clsDB.CancelRunningCampaigns()
+        Catch
+            'again - too bad, closing...
+        End Try
     End Sub
 
     Private Sub btnSelectAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSelectAllCampaigns.Click, mnuSelectAllContacts.Click
@@ -549,8 +544,8 @@ clean:
     End Sub
 
     ''' <summary>
-    ''' A scheduled run (RunCampaign.Run) sends each saved message here, on the UI thread, through the
-    ''' same sender as Send Now; its progress reaches the activity window.
+    ''' A scheduled run (RunCampaign.Run) sends each saved message here through the same sender as
+    ''' Send Now, off the UI thread; its progress reaches the activity window, whose Cancel stops it.
     ''' </summary>
     Public Sub SendSavedMessage(ByVal intSavedMessageID As Integer, ByVal intCampaignID As Integer)
         MS = New MailSender
@@ -559,10 +554,13 @@ clean:
         MS.MessagesBetweenInterval = intMsgNum
         MS.SavedMessageID = intSavedMessageID
         MS.CampaignID = intCampaignID
-        ' a worker of its own (bwEmail may have finished a run already), reporting to bwEmail's handler
+        ' a worker of its own (bwEmail may have finished a run already), reporting to bwEmail's handlers
         Dim bw As New System.ComponentModel.BackgroundWorker With {.WorkerReportsProgress = True}
+        Dim clsSender As MailSender = MS
+        AddHandler bw.DoWork, Sub(o, e) clsSender.SendSavedMessage(bw, e)
         AddHandler bw.ProgressChanged, AddressOf bwEmail_ProgressChanged
-        MS.SendSavedMessage(bw, New System.ComponentModel.DoWorkEventArgs(intCampaignID))
+        AddHandler bw.RunWorkerCompleted, AddressOf bwEmail_RunWorkerCompleted
+        bw.RunWorkerAsync(intCampaignID)
         Me.frmQConfig = Nothing
     End Sub
 

@@ -88,7 +88,7 @@ Public Class CampaignTests
         Dim msg As EMP.Message = SavedMessage(wiz.CampaignID)
         Assert.Equal("News for ###FIRSTNAME###", msg.Subject)
         Assert.Equal("price list.pdf", msg.Attachment)
-        Assert.Contains("###" & wiz.btnPersonalize.SubItems(0).Text & "###", msg.HTML)
+        Assert.Contains("###" & wiz.btnPersonalize.SubItems(0).Text.ToUpper() & "###", msg.HTML)
         Assert.Equal(strGroup, CType(msg.Groups(0), Group).Name)
     End Sub
 
@@ -148,7 +148,7 @@ Public Class CampaignTests
         Click(wiz.btnPreview)
 
         Dim strPreview As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "emp4_4", "preview", "src.htm")
-        Assert.Contains("###" & wiz.btnPersonalize.SubItems(0).Text & "###", File.ReadAllText(strPreview))
+        Assert.Contains("###" & wiz.btnPersonalize.SubItems(0).Text.ToUpper() & "###", File.ReadAllText(strPreview))
         Assert.True(Global.My.MyProject.Forms.frmWeb.Visible)
         Global.My.MyProject.Forms.frmWeb.Hide()
     End Sub
@@ -231,6 +231,31 @@ Public Class CampaignTests
         End Using
     End Sub
 
+    ''' <summary>Lets the windows run (the send workers report on this thread) until the condition holds, for up to 30 seconds.</summary>
+    Private Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
+        Dim dtEnd As Date = Now.AddSeconds(30)
+        While Not condition() AndAlso Now < dtEnd
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Assert.True(condition())
+    End Sub
+
+    ''' <summary>Schedules the campaign a minute ago, as the wizard's schedule dialog saves it, and runs the scheduler's tick.</summary>
+    Private Sub RunSchedulerWhenDue(ByVal intCampaignID As Integer)
+        Dim dtDue As Date = Now.AddMinutes(-1)
+        Dim frm As New frmSchedule
+        frm.CampaignID = intCampaignID
+        frm.LoadSchedule()
+        frm.Show()
+        frm.chkSchedule.Checked = True
+        frm.calDay.SetDate(dtDue.Date)
+        frm.dpTime.Value = dtDue
+        Click(frm.btnSave)
+        Assert.True(clsDB.CheckForScheduled)
+        GetType(frmMain).GetMethod("tmrScheduled_Elapsed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainWindowTests.Main, {Nothing, Nothing})
+    End Sub
+
     <Fact>
     Public Sub SchedulerSendsCampaignWhenDue()
         Using sink As New MailSink
@@ -240,28 +265,69 @@ Public Class CampaignTests
             Directory.CreateDirectory(strAttach)
             File.WriteAllText(Path.Combine(strAttach, "price list.pdf"), "prices")
 
-            ' schedule it a minute ago, as the wizard's schedule dialog saves it
-            Dim dtDue As Date = Now.AddMinutes(-1)
-            Dim frm As New frmSchedule
-            frm.CampaignID = wiz.CampaignID
-            frm.LoadSchedule()
-            frm.Show()
-            frm.chkSchedule.Checked = True
-            frm.calDay.SetDate(dtDue.Date)
-            frm.dpTime.Value = dtDue
-            Click(frm.btnSave)
-
-            Assert.True(clsDB.CheckForScheduled)
-            Dim f As frmMain = MainWindowTests.Main
-            ' the scheduler's tick
-            GetType(frmMain).GetMethod("tmrScheduled_Elapsed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, Nothing})
+            RunSchedulerWhenDue(wiz.CampaignID)
+            WaitFor(Function() clsDB.GetCampaign(wiz.CampaignID).Status = Campaign.enumStatus.Sent)
 
             Assert.Equal({strStamp & "@example.test"}, sink.Recipients.ToArray)
             Assert.Equal("News for Ann", sink.Message(0).Subject)
+            ' the field chosen from the editor's Personalize menu is filled
+            Assert.Contains(strStamp & "@example.test", sink.Message(0).HtmlBody)
+            Assert.DoesNotContain("###", sink.Message(0).HtmlBody)
             Assert.Equal("price list.pdf", sink.Message(0).Attachments.Single.ContentDisposition.FileName)
             ' a one-off schedule is removed after its run
             Assert.False(clsDB.CheckForScheduled)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ThrottledScheduledRunLeavesWindowLiveAndCancelStopsIt()
+        Using sink As New MailSink
+            sink.SendHere()
+            Dim strGroup As String = NewGroupWithContact()
+            Dim c As New Contact
+            c.GroupID = clsDB.GetGroupByName(strGroup).ID
+            c.Email = "b" & strStamp & "@example.test"
+            clsDB.SaveContact(c)
+            Dim intID As Integer = CreateCampaign(strGroup).CampaignID
+            ' one message, then 10 seconds' wait before the next
+            Dim cmp As Campaign = clsDB.GetCampaign(intID)
+            cmp.ThrottleEnabled = True
+            cmp.ThrottleNumber = 1
+            cmp.ThrottleEvery = 10
+            clsDB.UpdateCampaignSettings(cmp)
+
+            Dim dtStart As Date = Now
+            RunSchedulerWhenDue(intID)
+            Assert.True(Now < dtStart.AddSeconds(5))
+            Dim f As frmMain = MainWindowTests.Main
+            WaitFor(Function() f.txtResults.Text.Contains("Waiting 10 seconds to send the next 1 messages"))
+            f.btnCloseActivity.PerformClick()
+            WaitFor(Function() clsDB.GetCampaign(intID).Status = Campaign.enumStatus.Cancelled)
+            Assert.Single(sink.Recipients)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CreateFromHtmlFillsPlainTextWithPageText()
+        Dim wiz As frmCampaignWiz = CreateCampaign("")
+        Click(wiz.btnPrev)
+        Click(wiz.btnPrev)
+        wiz.wbEdit.Document.InvokeScript("SetContent", {"<style>p {color: red}</style><h1>Hello &amp; welcome</h1>" & vbCrLf & "<p>Line   two<br>three</p><script>go()</script>"})
+        wiz.btnAuto.PerformClick()
+        Assert.Equal("Hello & welcome" & vbCrLf & "Line two" & vbCrLf & "three", wiz.txtPlain.Text)
+        Click(wiz.btnNext)
+        Assert.Equal(wiz.txtPlain.Text, SavedMessage(wiz.CampaignID).Plain)
+    End Sub
+
+    <Fact>
+    Public Sub CancelledAttachDialogAddsNothing()
+        Dim wiz As frmCampaignWiz = CreateCampaign("")
+        Click(wiz.btnPrev)
+        Click(wiz.btnPrev)
+        ' a file chosen before; the dialog is cancelled this time
+        wiz.fdAttach.FileName = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "emp4_4", "emailtemplates", "global.css")
+        Click(wiz.btnAttach)
+        Assert.Equal("price list.pdf", wiz.txtAttach.Text)
     End Sub
 
 End Class

@@ -229,17 +229,22 @@ Public Class ContactsFormsTests
     End Sub
 
     <Fact>
-    Public Sub SubscribeCheckAddsSendersToGroup()
+    Public Sub SubscribeCheckAddsSendersToGroupOnce()
         Dim intGroup As Integer = NewGroup()
-        Dim strJoin As String = "join-" & strStamp & "@example.test"
         Using sink As New MailSink
-            sink.Messages.Add(Mail(strJoin, "subscribe", ""))
+            For i As Integer = 1 To 3
+                sink.Messages.Add(Mail("join" & i & "-" & strStamp & "@example.test", "subscribe", ""))
+            Next
             sink.Messages.Add(Mail("other-" & strStamp & "@example.test", "Unsubscribe", ""))
             Dim frm As frmUnsubscribe = RunCheck(sink, Sub(f) f.SetSubscribeMode(), intGroup)
             Dim rows() As DataRow = ContactsOf(intGroup)
-            Assert.Single(rows)
-            Assert.Equal(strJoin, rows(0)("Email"))
+            Assert.Equal({"join1-", "join2-", "join3-"}, rows.Select(Function(r) r("Email").ToString.Substring(0, 6)).ToArray)
             Assert.True(CBool(rows(0)("Subscribed")))
+            ' the handled messages were removed from the mailbox, so a second check adds nobody again
+            Assert.Equal(1, sink.Messages.Count)
+            Assert.Contains("Subject: Unsubscribe", sink.Messages(0))
+            Click(frm.btnCheck)
+            Assert.Equal(3, ContactsOf(intGroup).Length)
             frm.Close()
         End Using
     End Sub

@@ -7,7 +7,8 @@ Public Class ImportTests
         Dim intGroup As Integer = NewGroup("Pasted")
         Dim f As New frmImportPaste With {.groupNumber = intGroup}
         Shown(f)
-        f.txtEmails.Text = "ann@example.test" & vbTab & "Ann" & vbCrLf & "bob@example.test" & vbTab & "Bob"
+        ' as a spreadsheet copies them: ending in a line break
+        f.txtEmails.Text = "ann@example.test" & vbTab & "Ann" & vbCrLf & "bob@example.test" & vbTab & "Bob" & vbCrLf
         Dim dt As DataTable = CType(f.dg.DataSource, DataTable)
         dt.Columns(0).ColumnName = "Email"
         dt.Columns(1).ColumnName = "FirstName"
@@ -18,14 +19,8 @@ Public Class ImportTests
         Assert.Equal("Bob", ds.Tables(0).Rows(1)("FirstName"))
     End Sub
 
-    <Fact>
-    Public Sub ImportsCsvFileFindsAndExportsIt()
-        Dim intGroup As Integer = NewGroup("From file")
-        Directory.CreateDirectory(strDir)
-        Dim strCsv As String = Path.Combine(strDir, "three.csv")
-        File.WriteAllText(strCsv, "Email,First" & vbCrLf & "ann@example.test,Ann" & vbCrLf & "bob@example.test,""Bob, Jr""" & vbCrLf & "cy@example.test,Cy" & vbCrLf)
-        Dim f As New frmImport With {.groupNumber = intGroup}
-        Shown(f)
+    ''' <summary>Previews a comma-delimited file with a header line in frmImport, maps its two columns and imports it.</summary>
+    Private Shared Sub ImportCsv(ByVal f As frmImport, ByVal strCsv As String)
         f.cboType.SelectedIndex = 2 ' Comma delimited text file
         f.chkField.Checked = True
         f.txtFile.Text = strCsv
@@ -35,6 +30,21 @@ Public Class ImportTests
         dt.Columns(0).ColumnName = "Email"
         dt.Columns(1).ColumnName = "FirstName"
         f.btnImport.PerformClick()
+    End Sub
+
+    Private Function ThreeRowCsv() As String
+        Directory.CreateDirectory(strDir)
+        Dim strCsv As String = Path.Combine(strDir, "three.csv")
+        File.WriteAllText(strCsv, "Email,First" & vbCrLf & "ann@example.test,Ann" & vbCrLf & "bob@example.test,""Bob, Jr""" & vbCrLf & "cy@example.test,Cy" & vbCrLf)
+        Return strCsv
+    End Function
+
+    <Fact>
+    Public Sub ImportsCsvFileFindsAndExportsIt()
+        Dim intGroup As Integer = NewGroup("From file")
+        Dim f As New frmImport With {.groupNumber = intGroup}
+        Shown(f)
+        ImportCsv(f, ThreeRowCsv())
         Assert.Equal(3, clsDB.GetContacts(intGroup).Tables(0).Rows.Count)
 
         ' found by the simple search
@@ -61,5 +71,18 @@ Public Class ImportTests
         Dim lines As String() = File.ReadAllLines(e.txtFile.Text)
         Assert.Equal(3, lines.Length)
         Assert.Equal("""bob@example.test"",""Bob, Jr"",""""", lines(1))
+    End Sub
+
+    <Fact>
+    Public Sub ImportIgnoresContactsAlreadyInGroupWhenTicked()
+        Dim intGroup As Integer = NewGroup("Twice")
+        Dim strCsv As String = ThreeRowCsv()
+        Dim f As New frmImport With {.groupNumber = intGroup}
+        Shown(f)
+        f.chkIgnore.Checked = True
+        ImportCsv(f, strCsv)
+        ImportCsv(f, strCsv)
+        Assert.Equal("Imported 0 contacts", f.btnStatus.Text)
+        Assert.Equal(3, clsDB.GetContacts(intGroup).Tables(0).Rows.Count)
     End Sub
 End Class

@@ -171,7 +171,7 @@ Public Class MailSink
                         Else
                             w.WriteLine("+OK")
                             For i As Integer = 1 To Messages.Count
-                                w.WriteLine(item(i))
+                                If Messages(i - 1) <> "" Then w.WriteLine(item(i)) ' a deleted message is not listed
                             Next
                             w.WriteLine(".")
                         End If

@@ -83,13 +83,20 @@ Public Class MainWindowTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub ClosingWarnsWhenCampaignsAreScheduled()
-        Dim f As frmMain = Main
+    ''' <summary>A new campaign with this status; returns its ID.</summary>
+    Private Function NewCampaign(ByVal intStatus As Campaign.enumStatus) As Integer
         Dim c As New Campaign
-        c.CampaignName = "Scheduled " & Guid.NewGuid.ToString("N")
+        c.CampaignName = "Campaign " & Guid.NewGuid.ToString("N")
         c.GUID = Guid.NewGuid.ToString
-        Dim intID As Integer = clsDB.InsertCampaignSettings(c)
+        c.Status = intStatus
+        Return clsDB.InsertCampaignSettings(c)
+    End Function
+
+    <Fact>
+    Public Sub ExitWarnsWhenCampaignsAreScheduledAndYesCancelsRunningOnes()
+        Dim f As frmMain = Main
+        Dim intID As Integer = NewCampaign(Campaign.enumStatus.Draft)
+        Dim intRunning As Integer = NewCampaign(Campaign.enumStatus.Running)
         Dim frm As New frmSchedule
         frm.CampaignID = intID
         frm.LoadSchedule()
@@ -100,14 +107,21 @@ Public Class MainWindowTests
         Try
             f.EnableScheduleTimer()
             dlg.Answer = "No"
-            f.Close()
+            f.btnExit.PerformClick()
             Application.DoEvents()
             Assert.StartsWith("You have campaigns scheduled to run in the future.", dlg.LastText)
             Assert.True(f.Visible)
+            Assert.Equal(Campaign.enumStatus.Running, clsDB.GetCampaign(intRunning).Status)
+
+            dlg.Answer = "Yes"
+            f.Close()
+            Application.DoEvents()
+            Assert.True(f.IsDisposed)
+            Assert.Equal(Campaign.enumStatus.Cancelled, clsDB.GetCampaign(intRunning).Status)
         Finally
             clsDB.RemoveCampaignScheduled(intID)
             clsDB.DeleteCampaign(intID)
-            f.EnableScheduleTimer()
+            clsDB.DeleteCampaign(intRunning)
         End Try
     End Sub
 
@@ -115,8 +129,8 @@ End Class
 
 ''' <summary>
 ''' Modal windows block the test: this timer answers each message box with Answer (keeping its text
-''' in LastText; a box without that button is closed, so the test fails on LastText instead of hanging)
-''' and closes the print preview, keeping the report it showed. The forms' background workers report back
+''' in LastText; a box without that button is closed, so the test fails on LastText instead of hanging),
+''' cancels a file dialog and closes the print preview, keeping the report it showed. The forms' background workers report back
 ''' on this thread, as under Application.Run (the test runner's context runs them on pool threads, beside the forms).
 ''' </summary>
 Friend Class Dialogs
@@ -145,6 +159,7 @@ Friend Class Dialogs
                 f.Close()
                 Exit Sub
             End If
+            If f.GetType.Name = "DialogForm" AndAlso f.Visible Then f.Close() : Exit Sub
             If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
                 LastText = CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
                 For Each c As Control In f.Controls
