@@ -129,8 +129,9 @@ Namespace System.Windows.Forms
                 Case "SelectAll"
                     mBrowser.SelectAll()
                 Case "Copy"
-                    ' what a browser copies: the text it shows for the selected HTML
-                    If mBrowser.SelectionLength > 0 Then Clipboard.SetText(PageText(mBrowser.SelectedText))
+                    ' what a browser copies: the text it shows for the selected HTML (nothing when it shows none)
+                    Dim text As String = PageText(mBrowser.SelectedText)
+                    If text <> "" Then Clipboard.SetText(text)
                 Case Else
                     Return False
             End Select
