@@ -243,15 +243,7 @@ Public Class CampaignTests
 
     ''' <summary>Schedules the campaign a minute ago, as the wizard's schedule dialog saves it, and runs the scheduler's tick.</summary>
     Private Sub RunSchedulerWhenDue(ByVal intCampaignID As Integer)
-        Dim dtDue As Date = Now.AddMinutes(-1)
-        Dim frm As New frmSchedule
-        frm.CampaignID = intCampaignID
-        frm.LoadSchedule()
-        frm.Show()
-        frm.chkSchedule.Checked = True
-        frm.calDay.SetDate(dtDue.Date)
-        frm.dpTime.Value = dtDue
-        Click(frm.btnSave)
+        MainWindowTests.Schedule(intCampaignID, Now.AddMinutes(-1))
         Assert.True(clsDB.CheckForScheduled)
         GetType(frmMain).GetMethod("tmrScheduled_Elapsed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainWindowTests.Main, {Nothing, Nothing})
     End Sub

@@ -83,6 +83,18 @@ Public Class MainWindowTests
         End Try
     End Sub
 
+    ''' <summary>Schedules the campaign once at this date and time, as the wizard's schedule dialog saves it.</summary>
+    Friend Shared Sub Schedule(ByVal intCampaignID As Integer, ByVal dtDue As Date)
+        Dim frm As New frmSchedule
+        frm.CampaignID = intCampaignID
+        frm.LoadSchedule()
+        frm.Show()
+        frm.chkSchedule.Checked = True
+        frm.calDay.SetDate(dtDue.Date)
+        frm.dpTime.Value = dtDue
+        frm.btnSave.PerformClick()
+    End Sub
+
     ''' <summary>A new campaign with this status; returns its ID.</summary>
     Private Function NewCampaign(ByVal intStatus As Campaign.enumStatus) As Integer
         Dim c As New Campaign
@@ -97,13 +109,7 @@ Public Class MainWindowTests
         Dim f As frmMain = Main
         Dim intID As Integer = NewCampaign(Campaign.enumStatus.Draft)
         Dim intRunning As Integer = NewCampaign(Campaign.enumStatus.Running)
-        Dim frm As New frmSchedule
-        frm.CampaignID = intID
-        frm.LoadSchedule()
-        frm.Show()
-        frm.chkSchedule.Checked = True
-        frm.calDay.SetDate(Today.AddDays(30))
-        frm.btnSave.PerformClick()
+        Schedule(intID, Now.AddDays(30))
         Try
             f.EnableScheduleTimer()
             dlg.Answer = "No"
