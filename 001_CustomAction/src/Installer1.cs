@@ -98,8 +98,8 @@ namespace CustomAction
             {
                 try
                 {
-                    // Only this failure is shown to the user; the later SetValue calls then throw
-                    // because Key stays null.
+                    // Only this failure is shown to the user; it is then thrown again, so the commit
+                    // fails with its cause.
                     Key = softwareKey.CreateSubKey("SMTPQ");
                 }
                 catch (Exception ex4)
@@ -108,6 +108,9 @@ namespace CustomAction
                     var ex = ex4;
                     Interaction.MsgBox(ex.Message);
                     ProjectData.ClearProjectError();
+                    if (softwareKey != null) softwareKey.Close();
+                    if (software != null) software.Close();
+                    throw;
                 }
             }
 
@@ -125,6 +128,9 @@ namespace CustomAction
             // boolean.
             Key.SetValue("MaxThreads", "20");
             Key.SetValue("SaveSent", "yes");
+            Key.Close();
+            softwareKey.Close();
+            software.Close();
         }
 
         [SecurityPermission(SecurityAction.Demand)]
