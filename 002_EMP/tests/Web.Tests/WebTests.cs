@@ -148,8 +148,15 @@ public class WebTests
         var db = Site.Db();
         db.文员.InsertOnSubmit(new 文员 { 文件ID = f.ID, 职员ID = 2 });
         db.SubmitChanges();
-        Assert.Contains(f.编号, Site.Text(site.Client().GetAsync("/Weixin/WenJian2?lb=wj&yi=2").Result));
-        Assert.DoesNotContain(f.编号, Site.Text(site.Client().GetAsync("/Weixin/WenJian2?lb=wj&yi=3").Result));
+        // the list is the signed-in (Weixin/Login) staff member's, whatever yi says
+        Func<string, string> listOf = xm =>
+        {
+            var c = site.Client();
+            c.GetAsync("/Weixin/Login?uxm=" + xm + "&pwd=" + Pw).Wait();
+            return Site.Text(c.GetAsync("/Weixin/WenJian2?lb=wj&yi=2").Result);
+        };
+        Assert.Contains(f.编号, listOf("李四"));
+        Assert.DoesNotContain(f.编号, listOf("王五"));
     }
 
     [Fact]
@@ -157,6 +164,7 @@ public class WebTests
     {
         var a = NewAttachment();
         Assert.Contains("\"mc\":\"a.txt\"", Site.Text(site.Client().GetAsync("/Weixin/FuJian?gz=11&di=" + a.ri).Result));
+        Assert.Equal("{\"ID\":-1}", Site.Text(site.Client().GetAsync("/Weixin/FuJian?gz=99&di=" + a.ri).Result));
     }
 
     [Fact]

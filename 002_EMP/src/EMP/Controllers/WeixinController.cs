@@ -81,11 +81,12 @@ namespace Emp.Controllers
             string json = "";
             try
             {
+                int zyid = Convert.ToInt32(Session["职员ID"]);
                 var data =
                     from a in db.文件
                     join b in db.文员 on a.ID equals b.文件ID
                     where a.签批日期 != null && (lb == "tz" && a.类别 == "通知" || lb == "wj" && a.类别 != "通知")
-                    && b.职员ID == yi
+                    && b.职员ID == zyid
                     orderby a.日期 descending
                     select new
                            {
@@ -135,9 +136,9 @@ namespace Emp.Controllers
         public string FuJian(short gz, int di)
         {
             string json = "";
-            string tn = tableName(gz);
             try
             {
+                string tn = tableName(gz);
                 var data = db.附件.Where(a => a.表 == tn && a.ri == di).Select(a => new { a.ID, xh = a.序, mc = a.名称, rq = a.日期, dx = a.大小 });
                 json = new System.Web.Script.Serialization.JavaScriptSerializer().Serialize(data);
                 json = strJson(json);
