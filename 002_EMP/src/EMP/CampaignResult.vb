@@ -164,6 +164,7 @@ Public Class CampaignResult
         Catch
         End Try
         If (srlKey2 Is Nothing) Then
+            srlKey1.Close()
             Return -1
         End If
         Try
@@ -171,6 +172,8 @@ Public Class CampaignResult
         Catch
         End Try
         If (SMTPQKey Is Nothing) Then
+            srlKey2.Close()
+            srlKey1.Close()
             Return -1
         End If
         ' get listing of files in folder
@@ -180,6 +183,10 @@ Public Class CampaignResult
             strUnDelivDir = SMTPQKey.GetValue("UndelivDir", strUnDelivDir + "undeliverable")
         Catch
             Return -1
+        Finally
+            SMTPQKey.Close()
+            srlKey2.Close()
+            srlKey1.Close()
         End Try
         ' An UndelivDir value set to an empty string also ends with -1.
         If strUnDelivDir = "" Then
@@ -232,6 +239,7 @@ Public Class CampaignResult
                     File.Delete(strFile)
                     bKeepTrying = False
                 Catch
+                    bKeepTrying = False
                 End Try
             End While
         Next
