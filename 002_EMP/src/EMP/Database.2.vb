@@ -85,10 +85,10 @@ cleanup:
             End Try
         Else
             strSQL = "pRemoveCampScheduled"
-            clsOLE.BuildParameterList(arrParams, "@inCampaignID", "int", 0, CStr(intCID))
+            clsSQL.BuildParameterList(arrParams, "@inCampaignID", "int", 0, CStr(intCID))
 
             Try
-                clsOLE.ExecSQLCommand(strSQL, arrParams)
+                clsSQL.ExecSQLCommand(strSQL, arrParams)
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
@@ -191,7 +191,7 @@ cleanup:
             clsSQL.BuildParameterList(arrParams, "@inRepeatEvery", "int", 4, CStr(0))
             clsSQL.BuildParameterList(arrParams, "@inRepeatInterval", "int", 4, CStr(0))
             clsSQL.BuildParameterList(arrParams, "inSendOnce", "bit", 1, CStr(clsC.SendOnce))
-            clsOLE.BuildParameterList(arrParams, "inStatus", "int", , CStr(clsC.Status))
+            clsSQL.BuildParameterList(arrParams, "@inStatus", "int", , CStr(clsC.Status))
             clsSQL.ExecSQLCommand(strSQL, arrParams)
 
         End If
@@ -298,13 +298,13 @@ cleanup:
                 clsSQL.BuildParameterList(arrParams, "@inThrottleEvery", "int", , CStr(0))
                 clsSQL.BuildParameterList(arrParams, "@inThrottleNumber", "int", , CStr(0))
             End If
-            clsSQL.BuildParameterList(arrParams, "@inScheduleEnabled", "bit", , CStr(Boolean.Parse("False")))
+            clsSQL.BuildParameterList(arrParams, "@inScheduleEnabled", "bit", , CStr(clsC.ScheduleEnabled))
             clsSQL.BuildParameterList(arrParams, "@inStartTime", "datetime", 8, CStr(clsC.StartTime))
             clsSQL.BuildParameterList(arrParams, "@inStartDate", "datetime", 8, CStr(clsC.StartDate))
             clsSQL.BuildParameterList(arrParams, "@inRepeatEvery", "int", 4, CStr(clsC.RepeatEvery))
             clsSQL.BuildParameterList(arrParams, "@inRepeatInterval", "nvarchar", , clsC.RepeatInterval)
             clsSQL.BuildParameterList(arrParams, "@inSendOnce", "bit", 1, CStr(clsC.SendOnce))
-            clsOLE.BuildParameterList(arrParams, "inStatus", "int", , CStr(clsC.Status))
+            clsSQL.BuildParameterList(arrParams, "@inStatus", "int", , CStr(clsC.Status))
             clsSQL.BuildParameterList(arrParams, "@inCampaignID", "int", 4, CStr(clsC.CampaignID))
 
             Try
