@@ -51,12 +51,12 @@ Partial Public Class Database
 
 
             ' Reading row 0 only checks that the address maps to at least one group. If the result
-            ' is empty or unreadable, the whole outer loop ends, so later addresses in the list
-            ' are not processed.
+            ' is empty or unreadable, this address is skipped and the loop moves on to the next
+            ' address in the list.
             Try
                 drEmail = dsEmailGroupMapping.Tables(0).Rows(0)
             Catch ex
-                Exit For
+                Continue For
             End Try
 
             ' Only "S" and "B" set the flags. Exactly one of the two flags is True in the rows
