@@ -272,10 +272,13 @@ Partial Public Class Database
         msgReturn.Charset = drwTemp.Item("Charset").ToString()
         msgReturn.Template = drwTemp.Item("Template").ToString()
 
-        ' If SavedDate cannot be assigned, CreateDate is skipped as well. Both then keep the
-        ' values a new Message starts with.
+        ' If SavedDate or CreateDate cannot be assigned, it keeps the value a new Message
+        ' starts with.
         Try
             msgReturn.SavedDate = drwTemp.Item("SavedDate")
+        Catch
+        End Try
+        Try
             msgReturn.CreateDate = drwTemp.Item("CreateDate")
         Catch
         End Try
@@ -344,12 +347,13 @@ Partial Public Class Database
             End Try
         End If
 
-        ' If this read fails, the box is shown and the method goes on with drwTemp still Nothing.
+        ' If this read fails, the box is shown and a new, empty Message is returned.
         Try
             'read the dataset
             drwTemp = dstTemp.Tables(0).Rows(0)
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return msgReturn
         End Try
 
         msgReturn.MessageID = drwTemp.Item("MessageID")
@@ -362,22 +366,28 @@ Partial Public Class Database
         msgReturn.IsPlain = drwTemp.Item("IsPlain").ToString()
         msgReturn.IsHTML = drwTemp.Item("IsHTML").ToString()
         msgReturn.Charset = drwTemp.Item("Charset").ToString()
-        ' A failing SavedDate also skips CreateDate, as in GetSavedMessage.
+        ' If SavedDate or CreateDate cannot be assigned, it keeps the value a new Message
+        ' starts with.
         Try
             msgReturn.SavedDate = drwTemp.Item("SavedDate")
+        Catch
+        End Try
+        Try
             msgReturn.CreateDate = drwTemp.Item("CreateDate")
         Catch
         End Try
 
         Dim grpTemp As Group
-        For Each drwTemp In dstlstTemp.Tables(0).Rows
+        If dstlstTemp IsNot Nothing Then
+            For Each drwTemp In dstlstTemp.Tables(0).Rows
 
-            grpTemp = New Group
-            grpTemp.ID = drwTemp.Item("ID").ToString()
-            grpTemp.Name = drwTemp.Item("Name").ToString()
-            msgReturn.Groups.Add(grpTemp)
+                grpTemp = New Group
+                grpTemp.ID = drwTemp.Item("ID").ToString()
+                grpTemp.Name = drwTemp.Item("Name").ToString()
+                msgReturn.Groups.Add(grpTemp)
 
-        Next
+            Next
+        End If
 
         Return msgReturn
 
