@@ -138,8 +138,8 @@ Partial Public Class Database
                     "nvarchar", 0, clsMessage.Guid)
             clsSQL.BuildParameterList(strParamList, "@inCharset", _
                     "nvarchar", 0, clsMessage.Charset)
-            clsOLE.BuildParameterList(strParamList, "inTemplate", _
-                    "Text", 0, clsMessage.Template)
+            clsSQL.BuildParameterList(strParamList, "@inTemplate", _
+                    "nvarchar", 0, clsMessage.Template)
             Try
                 clsSQL.ExecSQLCommand(strCommand, strParamList, Nothing)
             Catch excThrown As Exception
@@ -290,6 +290,8 @@ CLEANUP:
                     "datetime", 0, clsMessage.SavedDate)
             clsSQL.BuildParameterList(strParamList, "@inCharset", _
                     "nvarchar", 0, clsMessage.Charset)
+            clsSQL.BuildParameterList(strParamList, "@inTemplate", _
+                    "nvarchar", 0, clsMessage.Template)
             clsSQL.BuildParameterList(strParamList, "@inMessageID", _
                     "int", 0, clsMessage.MessageID)
             Try
