@@ -64,6 +64,8 @@ Partial Public Class Database
 
             Dim drCurRow As DataRow
 
+            If dsIndentity Is Nothing Then GoTo Cleanup
+
             Try
                 ' An empty result table throws IndexOutOfRangeException here, which is the "no row
                 ' for this GUID" case. The group links are then skipped.
@@ -130,6 +132,8 @@ Partial Public Class Database
             End Try
 
             Dim drCurRow As DataRow
+
+            If dsIndentity Is Nothing Then GoTo Cleanup
 
             Try
                 drCurRow = dsIndentity.Tables(0).Rows(0)
