@@ -70,12 +70,13 @@ Partial Public Class Database
                 MsgBox(ex.Message)
             End Try
         End If
-        ' If the message query failed or returned no rows, the message box appears here. The field
-        ' reads below then throw to the caller.
+        ' If the message query failed or returned no rows, the message box appears here and a new,
+        ' empty Message is returned.
         Try
             drMessage = dsMessage.Tables(0).Rows(0)
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return clsMessage
         End Try
         clsMessage.MessageID = CInt(drMessage("MessageID"))
         clsMessage.Subject = (drMessage("Subject")).ToString
@@ -89,19 +90,24 @@ Partial Public Class Database
         clsMessage.IsPlain = CBool((drMessage("IsPlain")).ToString)
         clsMessage.IsHTML = CBool((drMessage("IsHTML")).ToString)
         clsMessage.Charset = drMessage("Charset").ToString
-        ' If SavedDate cannot be converted, CreateDate is skipped too, and both keep their
-        ' defaults without any error shown.
+        ' If SavedDate or CreateDate cannot be converted, it keeps its default without any error
+        ' shown.
         Try
             clsMessage.SavedDate = CDate(drMessage("SavedDate"))
+        Catch ex As Exception
+        End Try
+        Try
             clsMessage.CreateDate = CDate(drMessage("CreateDate"))
         Catch ex As Exception
         End Try
+        If dsGroups IsNot Nothing Then
         For Each drGroups In dsGroups.Tables(0).Rows
             Dim clsGroup As New Group
             clsGroup.ID = CInt((drGroups("ID")).ToString)
             clsGroup.Name = drGroups("Name").ToString
             clsMessage.Groups.Add(clsGroup)
         Next
+        End If
         Return clsMessage
 
     End Function
@@ -245,12 +251,12 @@ Cleanup:
             strSQL = "EXECUTE pGetTempMessageGroups"
             clsOLE.BuildParameterList(intParamArry, "MessageID", "Number", 0, CStr(intMessageID))
             dsGroups = clsOLE.GetDataSet(strSQL, intParamArry)
-            ' With no groups, this jumps past the deletes below, so the temporary message and its
-            ' group rows are kept.
+            ' With no groups, this jumps straight to the deletes below, so the temporary message and
+            ' its group rows are removed.
             Try
                 drGroups = dsGroups.Tables(0).Rows(0)
             Catch ex As Exception
-                GoTo Cleanup
+                GoTo DeleteTemp
             End Try
             For Each drGroups In dsGroups.Tables(0).Rows
                 intParamArry = Nothing
@@ -262,6 +268,7 @@ Cleanup:
             Next
             ' The group links are deleted before the message row they point to. Both deletes reuse
             ' this single parameter array because each takes only the message ID.
+DeleteTemp:
             intParamArry = Nothing
             clsOLE.BuildParameterList(intParamArry, "MessageID", "Number", 0, CStr(intMessageID))
             strSQL = "EXECUTE pDeleteFromTempMessageGroup"
@@ -290,7 +297,7 @@ Cleanup:
             Try
                 drGroups = dsGroups.Tables(0).Rows(0)
             Catch ex As Exception
-                GoTo Cleanup
+                GoTo DeleteTempSQL
             End Try
             For Each drGroups In dsGroups.Tables(0).Rows
                 intParamArry = Nothing
@@ -301,7 +308,8 @@ Cleanup:
                 clsSQL.ExecSQLCommand(strSQL, intParamArry)
             Next
             ' The deletes run only after the sent copy and its groups have been written. A failure
-            ' earlier leaves the temporary message in place.
+            ' earlier leaves the temporary message in place; with no groups it goes straight here.
+DeleteTempSQL:
             intParamArry = Nothing
             clsSQL.BuildParameterList(intParamArry, "@inMessageID", "int", 0, CStr(intMessageID))
             strSQL = "pDeleteFromTempMessageGroup"
