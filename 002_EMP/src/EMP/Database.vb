@@ -415,7 +415,7 @@ Partial Public Class Database
             clsOLE.ExecSQLCommand(strSQL, pList, Nothing)
         Else
             strSQL = "DELETE FROM Contacts WHERE ID IN (" & strDelete & ")"
-            clsSQL.ExecSQLCommand(strSQL, pList, Nothing)
+            clsSQL.ExecTextCommand(strSQL, pList, Nothing)
         End If
 
     End Sub
