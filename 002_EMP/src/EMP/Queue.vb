@@ -374,6 +374,8 @@ Public Class Queue
             End If
         Catch ex As Exception
             RaiseEvent SendMessage("Did not connect to SMTP Server: " & ex.Message.Replace("smtp.sendgrid.net", "smtp.mailer.example"), 0)
+            UpdateStatus(campaign, Campaign.enumStatus.Draft)
+            clsDB.BatchMode = False
             Return
         End Try
         Try
@@ -386,6 +388,8 @@ Public Class Queue
         intContactCount = clsDB.GetContactCount(intSavedMessageID, intCampaignid)
         If intContactCount = 0 Then
             RaiseEvent SendMessage("No contacts were found. Make sure this campaign has a message assigned to it, that the message is assigned to a group and that the group's contacts are subscribed. Also, campaigns can only be sent to a recipient one time, so you may need to create a new campaign.", dblIntervalCount)
+            UpdateStatus(campaign, Campaign.enumStatus.Draft)
+            clsDB.BatchMode = False
             Return
         End If
 
@@ -492,25 +496,25 @@ Public Class Queue
                     'Send the case info with batch send.
                     If clsVersionInfo.TheVersion = 4 Then
                         ' The X-SMTPAPI unique_args let SendGrid events be tied back to campaign,
-                        ' list and contact. Values are inserted as-is inside the JSON quotes.
+                        ' list and contact. Text values are JSON-escaped inside the JSON quotes.
                         xSMTPAPI.Append("{""unique_args"":{""campaignid"":""###campaignid###"",""campaignname"":""###campaignname###"",""listid"":""###listid###"",""listname"":""###listname###"",""contactid"":""###contactid###""}}")
 
                         xSMTPAPI.Replace("###campaignid###", campaign.CampaignID)
-                        xSMTPAPI.Replace("###campaignname###", campaign.CampaignName)
+                        xSMTPAPI.Replace("###campaignname###", JsonEscape(campaign.CampaignName))
                         xSMTPAPI.Replace("###listid###", intCurrentGroupID)
-                        xSMTPAPI.Replace("###listname###", strGroupName)
+                        xSMTPAPI.Replace("###listname###", JsonEscape(strGroupName))
                         xSMTPAPI.Replace("###contactid###", intCurrentCount)
                         email.AddHeaderField("X-SMTPAPI", xSMTPAPI.ToString())
 
                         If campaign.OpenTracking = True Then
                             openLink.Append("http://app.mailer.example/events/open.aspx")
-                            openLink.Append("?uid=" & clsSettings.SMTPUserName)
+                            openLink.Append("?uid=" & UrlEncode(clsSettings.SMTPUserName))
                             openLink.Append("&cid=" & campaign.CampaignID)
-                            openLink.Append("&cname=" & campaign.CampaignName)
+                            openLink.Append("&cname=" & UrlEncode(campaign.CampaignName))
                             openLink.Append("&lid=" & intCurrentGroupID)
-                            openLink.Append("&lname=" & strGroupName)
+                            openLink.Append("&lname=" & UrlEncode(strGroupName))
                             openLink.Append("&pid=" & intCurrentCount)
-                            openLink.Append("&e=" & drContact.Item("Email").ToString())
+                            openLink.Append("&e=" & UrlEncode(drContact.Item("Email").ToString()))
                             ' messageBody is rebuilt from outbox.HTML for each recipient, so the
                             ' base URL is always present to replace once per contact.
                             messageBody.Replace("http://app.mailer.example/events/open.aspx", openLink.ToString)
@@ -552,6 +556,8 @@ Public Class Queue
                             email.AddFileAttachment(outbox.Attachment)
                         Catch attachEx As Exception
                             RaiseEvent SendMessage("Could not add attachment: " & If(attachEx.InnerException IsNot Nothing, attachEx.InnerException.ToString(), attachEx.Message), 0)
+                            UpdateStatus(campaign, Campaign.enumStatus.Draft)
+                            clsDB.BatchMode = False
                             Return
                         End Try
                     End If
@@ -644,6 +650,10 @@ campaignend:
         intSecondPos = strCharset.IndexOf(")")
         Dim str1 As String = strCharset.Substring(intFirstPos + 1, intSecondPos - intFirstPos - 1)
         Return str1
+    End Function
+    Private Function JsonEscape(ByVal strValue As String) As String
+        If strValue Is Nothing Then Return strValue
+        Return strValue.Replace("\", "\\").Replace("""", "\""")
     End Function
     ''' <summary>
     ''' Edits the builder in place. Tokens are matched case-sensitively. Every listed column must
