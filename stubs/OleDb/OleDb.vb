@@ -14,8 +14,10 @@ Namespace System.Data.OleDb
 
     Public Enum OleDbType
         [Integer] = 3
+        Currency = 6
         [Date] = 7
         [Boolean] = 11
+        [Decimal] = 14
         WChar = 130
         Numeric = 131
         VarWChar = 202

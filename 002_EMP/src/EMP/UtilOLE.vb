@@ -153,6 +153,9 @@ Public Class UtilOLE
                 ' order of the placeholders in the SQL.
                 For x As Integer = 0 To UBound(strParam)
                     sqlParam = GetSQLParameter(strParam(x, 0), strParam(x, 1), strParam(x, 2))
+                    If sqlParam Is Nothing Then
+                        Return sqlDataSet
+                    End If
                     sqlParam.Value = strParam(x, 3)
                     .Parameters.Add(sqlParam)
                 Next
@@ -186,6 +189,7 @@ Public Class UtilOLE
         If strSQL = "" Then
             MsgBox("ERROR! Problems executing SQL Command." & vbCrLf & _
             "ErrMsg -> Missing SQL command")
+            Exit Sub
         End If
         With sqlCommand
             .CommandText = strSQL
@@ -202,8 +206,11 @@ Public Class UtilOLE
 
         sqlConnection.Open()
         sqlCommand.Connection = sqlConnection
-        sqlCommand.ExecuteNonQuery()
-        sqlConnection.Close()
+        Try
+            sqlCommand.ExecuteNonQuery()
+        Finally
+            sqlConnection.Close()
+        End Try
         sqlConnection = Nothing
         sqlCommand = Nothing
 
@@ -224,7 +231,11 @@ Public Class UtilOLE
                 Return New OleDbParameter(strParamName, OleDbType.Boolean)
             Case "Date/Time"
                 Return New OleDbParameter(strParamName, OleDbType.Date)
-            Case "Currency", "Decimal", "Autonumber"
+            Case "Currency"
+                Return New OleDbParameter(strParamName, OleDbType.Currency)
+            Case "Decimal"
+                Return New OleDbParameter(strParamName, OleDbType.Decimal)
+            Case "Autonumber"
                 Return New OleDbParameter(strParamName, OleDbType.Integer)
         End Select
 
