@@ -326,6 +326,8 @@ Public Class UtilSQL
                 WriteToErrorLog(ex.Message, ex.StackTrace, "Error Executing SQL Command " & strSQL)
                 MsgBox("Error Executing SQL Command " & strSQL & vbCrLf & ex.Message)
             End If
+        Finally
+            commandConnect.Close()
         End Try
 
         commandConnect = Nothing
@@ -381,6 +383,8 @@ Public Class UtilSQL
                 WriteToErrorLog(ex.Message, ex.StackTrace, "Error Executing SQL Command " & strSQL)
                 MsgBox("Error Executing SQL Command " & strSQL & vbCrLf & ex.Message)
             End If
+        Finally
+            commandConnect.Close()
         End Try
 
         commandConnect = Nothing
