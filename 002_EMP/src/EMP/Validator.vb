@@ -19,7 +19,7 @@ Public Class Validator
         Dim strExpression As String
         Dim r As Regex
 
-        strExpression = "\w+([-+.]\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*"
+        strExpression = "^\s*\w+([-+.]\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*\s*$"
 
         r = New Regex(strExpression)
 
@@ -94,7 +94,7 @@ Public Class Validator
         Dim r As Regex
 
         'Valid times only allow upto 2 digets for the hour, a colon, 2 digets for the min, optional seconds, a space then AM or PM
-        r = New Regex("^((([1-9])|(1[0-2]))\:([0-5][0-9])((\s)|(\:([0-5][0-9])\s))([AM|PM|am|pm]{2,2}))")
+        r = New Regex("^((([1-9])|(1[0-2]))\:([0-5][0-9])((\s)|(\:([0-5][0-9])\s))([AaPp][Mm]))$")
 
         blnIsValidTime = r.IsMatch(strTime)
     End Function

@@ -108,6 +108,11 @@ Public Class ContactsFormsTests
         Assert.True(frm.Visible)
         Assert.NotEqual("", frm.lblErr.Text)
         Assert.Empty(ContactsOf(intGroup))
+        ' an address among other text is no address either
+        frm.txtEmail.Text = "Ann ann@example.test"
+        Click(frm.btnSave)
+        Assert.True(frm.Visible)
+        Assert.Empty(ContactsOf(intGroup))
         frm.Close()
     End Sub
 
