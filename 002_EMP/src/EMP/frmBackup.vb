@@ -2,6 +2,19 @@ Namespace EMP
 Public Class frmBackup
     Dim clsVersion As New VersionInfo
     Dim clsOLE As New UtilOLE
+    Dim strSourcePath As String
+    Dim strBackupPath As String
+
+    Private Delegate Sub ReportStatusDelegate(ByVal strStatus As String, ByVal strMessage As String)
+
+    Private Sub ReportStatus(ByVal strStatus As String, ByVal strMessage As String)
+        If Me.InvokeRequired Then
+            Me.Invoke(New ReportStatusDelegate(AddressOf ReportStatus), strStatus, strMessage)
+            Exit Sub
+        End If
+        lblStatus.Text = strStatus
+        If strMessage <> "" Then MsgBox(strMessage)
+    End Sub
 
     Private Sub frmBackup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The paths are only filled for an Access database. Otherwise both boxes stay empty and
@@ -20,6 +33,8 @@ Public Class frmBackup
         ' RunWorkerAsync throws while the worker is still running, so a second click during a
         ' backup is ignored.
         If (bgBackup.IsBusy <> True) Then
+            strSourcePath = txtPath.Text
+            strBackupPath = txtBackupPath.Text
             bgBackup.RunWorkerAsync()
         End If
     End Sub
@@ -27,15 +42,14 @@ Public Class frmBackup
     Private Sub DoBackup()
         Try
             ' The default folder (My Documents\EMP) may not exist yet.
-            System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(txtBackupPath.Text.Replace("\", System.IO.Path.DirectorySeparatorChar)))
+            System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(strBackupPath.Replace("\", System.IO.Path.DirectorySeparatorChar)))
             ' Overwrite is on, so an earlier file at the same path is replaced without asking.
-            System.IO.File.Copy(txtPath.Text, txtBackupPath.Text, True)
+            System.IO.File.Copy(strSourcePath, strBackupPath, True)
         Catch ex As Exception
-            lblStatus.Text = "Backup failed."
-            MsgBox(ex.Message.ToString)
+            ReportStatus("Backup failed.", ex.Message.ToString)
             Exit Sub
         End Try
-        lblStatus.Text = "Backup complete."
+        ReportStatus("Backup complete.", "")
     End Sub
 
     Private Sub btnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen.Click
@@ -49,7 +63,7 @@ Public Class frmBackup
     End Sub
 
     Private Sub bgBackup_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgBackup.DoWork
-        lblStatus.Text = "Backup in progress. Please wait."
+        ReportStatus("Backup in progress. Please wait.", "")
         DoBackup()
     End Sub
 End Class
