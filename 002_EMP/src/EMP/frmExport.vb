@@ -101,6 +101,10 @@ Public Class frmExport
         strDelimiter = txtDelimiter.Text
     End Sub
 
+    Private Sub txtDelimiter_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDelimiter.TextChanged
+        strDelimiter = txtDelimiter.Text
+    End Sub
+
     Private Sub btnBrowse_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
         'Present a save dialog
         SaveDialog = New SaveFileDialog
@@ -142,11 +146,11 @@ Public Class frmExport
         clsDB.BatchMode = True
         Try
             wStream = New StreamWriter(txtFile.Text)
-        Catch ex As IOException
+        Catch ex As Exception
             MsgBox(ex.Message)
         End Try
 
-        ' wStream stays Nothing only when the constructor threw an IOException, which has already
+        ' wStream stays Nothing only when the constructor threw an exception, which has already
         ' been shown to the user.
         If wStream Is Nothing Then
             clsDB.BatchMode = False
@@ -230,7 +234,7 @@ Public Class frmExport
 
                             If l = iNumCols Then strDel = ""
 
-                            wStream.Write(""""c & dataRowContacts.Item(l) & """"c & strDel)
+                            wStream.Write(""""c & CStr(dataRowContacts.Item(l) & "").Replace("""", """""") & """"c & strDel)
                         Next
                         wStream.Write(wStream.NewLine)
                     Next

@@ -35,7 +35,7 @@ Public Class ImportTests
     Private Function ThreeRowCsv() As String
         Directory.CreateDirectory(strDir)
         Dim strCsv As String = Path.Combine(strDir, "three.csv")
-        File.WriteAllText(strCsv, "Email,First" & vbCrLf & "ann@example.test,Ann" & vbCrLf & "bob@example.test,""Bob, Jr""" & vbCrLf & "cy@example.test,Cy" & vbCrLf)
+        File.WriteAllText(strCsv, "Email,First" & vbCrLf & "ann@example.test,Ann" & vbCrLf & "bob@example.test,""Bob, Jr""" & vbCrLf & "cy@example.test,""Cy """"C""""""" & vbCrLf)
         Return strCsv
     End Function
 
@@ -71,6 +71,7 @@ Public Class ImportTests
         Dim lines As String() = File.ReadAllLines(e.txtFile.Text)
         Assert.Equal(3, lines.Length)
         Assert.Equal("""bob@example.test"",""Bob, Jr"",""""", lines(1))
+        Assert.Equal("""cy@example.test"",""Cy """"C"""""",""""", lines(2))
     End Sub
 
     <Fact>
