@@ -4,8 +4,8 @@ Public Class frmHandheld
     ''' Shows the given HTML in the browser placed over the phone picture.
     ''' </summary>
     Public Sub LoadURL(ByVal strText As String)
-        wb.DocumentText = strText
         wb.Refresh()
+        wb.DocumentText = strText
     End Sub
 End Class
 End Namespace
