@@ -187,6 +187,7 @@ Public Class frmImport
                 conData.Open()
             Catch ex As Exception
                 MsgBox(ex.ToString())
+                Exit Sub
             End Try
         End If
         ' The restriction array is catalog, schema, table name, table type. "TABLE" limits the
@@ -198,6 +199,7 @@ Public Class frmImport
             frmts.addItem(row("TABLE_NAME"))
             int += 1
         Next
+        conData.Close()
         frmts.Hide()
         frmts.Show()
         btnStatus.Text = "Ready."
@@ -214,6 +216,7 @@ Public Class frmImport
             dsAccessTable = clsAcessUtil.GetDataSet(strQuery, Nothing, Nothing)
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
         End Try
         ' On an empty table the method returns here, and dtContacts keeps whatever was previewed
         ' before.
@@ -232,7 +235,7 @@ Public Class frmImport
             dtContacts = dsAccessTable.Tables(0)
             dg.DataSource = dtContacts
             dg.Refresh()
-            btnStatus.Text = "Found " & dtContacts.Rows.Count & " & records."
+            btnStatus.Text = "Found " & dtContacts.Rows.Count & " records."
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -563,6 +566,7 @@ SkipRest:
             myDataAdapter.Fill(myDataSet)
         Catch e As Exception
             MsgBox(e.Message)
+            myConnection.Close()
             Exit Sub
         End Try
         dtContacts = myDataSet.Tables(0)

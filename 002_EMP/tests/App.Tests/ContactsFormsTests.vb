@@ -138,6 +138,7 @@ Public Class ContactsFormsTests
         Click(sel.btnOK)
         Assert.Equal("People", sel.tablename)
         Assert.Equal(2, CType(frm.dg.DataSource, DataTable).Rows.Count)
+        Assert.Equal("Found 2 records.", frm.btnStatus.Text)
         ' map the columns as the header menu does, then import
         For Each strField As String In {"Email", "FirstName"}
             frm.GetType.GetField("columnClicked", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, If(strField = "Email", 0, 1))
