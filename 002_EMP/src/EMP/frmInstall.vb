@@ -43,7 +43,7 @@ Public Class frmInstall
         clsUtilSQL = New UtilSQL
         clsUtilSQL.BatchMode = True
 
-        clsUtilSQL.ExecTextCommand(File.OpenText("tables.sql").ReadToEnd)
+        clsUtilSQL.ExecTextCommand(File.ReadAllText("tables.sql"))
 
         Application.DoEvents()
         Try
@@ -106,6 +106,7 @@ SkipProcCreation:
             Try
                 sr = New StreamReader(dir & "\procs.sql")
             Catch ex As Exception
+                MsgBox(ex.ToString)
                 GoTo SkipProcCreation
             End Try
         Else
@@ -125,7 +126,8 @@ SkipProcCreation:
             ' Renaming the update folder with a file-time suffix keeps these scripts from running
             ' again on the next start.
             Directory.Move(dir, Application.StartupPath & "\update" & Now.ToFileTime)
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
 SkipProcCreation:
         Return bln
