@@ -11,8 +11,9 @@ Public Class frmList
         Dim str() As String = txtEmails.Lines
         Dim i2 As Integer = 0
         Dim i3 As Integer = 0
+        blnCancel = False
         For Each strEmail In str
-            ' Cancel sets this flag and nothing here clears it. After a cancel, the loop ends
+            ' Cancel sets this flag and each new run clears it first. After a cancel, the loop ends
             ' early and no summary is shown.
             If blnCancel = True Then Exit Sub
             ' The summary counts addresses, not contacts. An address matching three contacts adds
