@@ -263,7 +263,9 @@ Public Class frmMail
         Dim fiImage As IO.FileInfo = Nothing
         fdAttach.Filter = "All Files(*.*)|*.*"
         fdAttach.Title = "Add Attachment"
-        fdAttach.ShowDialog()
+        If fdAttach.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+            Exit Sub
+        End If
         ' The chosen file is copied into the shared Attachments folder, and the path saved with
         ' the message points to that copy.
         If Not IO.Directory.Exists(Application.CommonAppDataPath & "\Attachments") Then
@@ -273,16 +275,19 @@ Public Class frmMail
             fiImage = New System.IO.FileInfo(fdAttach.FileName)
         Catch ex As Exception
         End Try
-        ' An empty FileName means the dialog was cancelled, so txtAttach keeps its old value.
+        ' A cancelled dialog has left above, so FileName holds the chosen file.
         If Not fdAttach.FileName = "" Then
+            Dim strDest As String = Application.CommonAppDataPath & "\Attachments\" & System.Guid.NewGuid().ToString
             Try
-                ' If a file with the same name is already in Attachments, the IOException is
-                ' ignored and the existing copy's path is used.
-                IO.File.Copy(fdAttach.FileName, Application.CommonAppDataPath & "\Attachments\" & fiImage.Name)
-            Catch ex As NullReferenceException
-            Catch ex As IO.IOException
+                ' Each copy goes into its own folder under Attachments, so a file with the same
+                ' name as an earlier attachment never replaces or stands in for it.
+                IO.Directory.CreateDirectory(strDest)
+                IO.File.Copy(fdAttach.FileName, strDest & "\" & fiImage.Name)
+            Catch ex As Exception
+                MsgBox("The attachment could not be copied: " & ex.Message)
+                Exit Sub
             End Try
-            txtAttach.Text = Application.CommonAppDataPath & "\Attachments\" & fiImage.Name
+            txtAttach.Text = strDest & "\" & fiImage.Name
         End If
     End Sub
 
