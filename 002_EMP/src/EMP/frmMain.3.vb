@@ -128,8 +128,6 @@ Partial Public Class frmMain
         Dim strMesg(,) As String = Nothing
         Dim strMessage As String = ""
 
-        dsMessages = clsDB.GetMessages(type)
-
         Select Case type
             Case 0
                 SetGridStyle("Outbox")
@@ -234,6 +232,7 @@ Partial Public Class frmMain
         Dim i As Integer
         Dim intErrCount As Integer = clsDB.ErrCount
         Dim dt As DataTable = dg.DataSource
+        If dt Is Nothing Then Exit Sub
 
         For i = 0 To dt.Rows.Count - 1
             If dg.IsSelected(i) Then dblSelRows = dblSelRows + 1
@@ -280,6 +279,8 @@ Partial Public Class frmMain
 
         If Not bwContacts.IsBusy = True Then
             bwContacts.RunWorkerAsync(arrContactIDs)
+        Else
+            MsgBox("A deletion is already in progress. Please try again when it has finished.")
         End If
     End Sub
     Private Sub btnEditContact_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEditContact.Click, mnuEditContact.Click
@@ -289,7 +290,8 @@ Partial Public Class frmMain
         Try
             frmNewC.ID = dg.Item(dg.CurrentRowIndex, 0)
         Catch ex As Exception
-
+            MsgBox("You must select a contact to edit.")
+            Exit Sub
         End Try
         frmNewC.group = groupNum
         frmNewC.LoadTextBoxes()
@@ -328,7 +330,7 @@ Partial Public Class frmMain
 
         'Check the group for records before informing the user. Otherwise the msgbox will say no contacts are present.
         For Each lstItem As ListViewItem In lstGroups.Items
-            If lstItem.Tag = groupNum Then
+            If CStr(lstItem.Tag) = CStr(groupNum) Then
                 grpname = " " & lstItem.Text
                 Exit For
             End If
@@ -373,6 +375,7 @@ Partial Public Class frmMain
         Dim test As New Label
         Dim i As Integer
         Dim dt As DataTable = dg.DataSource
+        If dt Is Nothing Then Exit Sub
 
         For i = 0 To dt.Rows.Count - 1
             If dg.IsSelected(i) Then
@@ -381,8 +384,9 @@ Partial Public Class frmMain
             End If
         Next
         frmNewM = Nothing
-        If sel = 0 Then MsgBox("You must select contacts to move.")
-        If sel = 1 Then
+        If sel = 0 Then
+            MsgBox("You must select contacts to move.")
+        ElseIf sel = 1 Then
             lblStatus.Text = "Moved contact successfully."
             Call GetContacts()
         Else
@@ -479,7 +483,9 @@ Partial Public Class frmMain
         rbnContacts.Select()
         For Each lstItem As ListViewItem In lstGroups.Items
             If lstItem.Selected Then
-                groupNum = CInt(lstItem.Tag)
+                Dim intGroup As Integer
+                If Not Integer.TryParse(CStr(lstItem.Tag), intGroup) Then Exit For
+                groupNum = intGroup
                 groupName = lstItem.Text
                 GetContacts()
                 lblStatus.Text = "Current group: " & lstItem.Text & ": " & cntContacts & " contacts"
@@ -538,14 +544,12 @@ Partial Public Class frmMain
             dsContacts = clsDB.DynamicSQL(strDynamicSQL)
             dg.DataSource = dsContacts.Tables(0)
             cntContacts = dsContacts.Tables(0).Rows.Count
+            lblStatus.Text = "Search found " & cntContacts & " result(s)."
         Catch ex As Data.SqlClient.SqlException
             MsgBox(ex.Message)
         Catch ex As Exception
             lblStatus.Text = "Search found no results."
         End Try
-
-
-        lblStatus.Text = "Search found " & cntContacts & " result(s)."
 
 
         If Not frmS Is Nothing Then

@@ -149,6 +149,7 @@ ExitSub:
         Dim original_number_of_errors As Integer = clsDB.ErrCount
 
         dt = dg.DataSource
+        If dt Is Nothing Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
 
         ' Selected rows are counted first so the status can show "m of n" while updating.
@@ -212,6 +213,7 @@ ExitSub:
         Dim original_number_of_errors As Integer = clsDB.ErrCount
 
         dt = dg.DataSource
+        If dt Is Nothing Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
 
         For I = 0 To dt.Rows.Count - 1
