@@ -550,6 +550,8 @@ Partial Public Class frmMain
 
 
         dg.Width = PanelEx2.Width
+        wb.Height = PanelEx2.Height
+        wb.Width = PanelEx2.Width
         Me.Refresh()
 
     End Sub
