@@ -90,6 +90,7 @@ Public Class frmMove
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Dim g As groupItem
         g = CType(cboGroups.SelectedItem, groupItem)
+        If g Is Nothing Then Exit Sub
 
         RaiseEvent doMove(g.groupNum)
         Me.Hide()

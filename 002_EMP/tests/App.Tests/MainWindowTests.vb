@@ -1,5 +1,5 @@
 ' Main-window jobs driven through the real frmMain (its default instance, the program's main form):
-' the Statistics, Settings and Help tabs, the colour theme, the warning on exit.
+' the Statistics, Settings and Help tabs, the colour theme, the warning on exit, moving contacts.
 Public Class MainWindowTests
     Implements IDisposable
 
@@ -129,6 +129,16 @@ Public Class MainWindowTests
             clsDB.DeleteCampaign(intID)
             clsDB.DeleteCampaign(intRunning)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub MoveWithNoGroupChosenKeepsTheDialog()
+        Main.btnMove.PerformClick()
+        Dim m As frmMove = Application.OpenForms.OfType(Of frmMove).Last
+        m.cboGroups.SelectedIndex = -1 ' as typed text that names no group leaves it
+        m.btnSave.PerformClick()
+        Assert.True(m.Visible)
+        m.Close()
     End Sub
 
 End Class
