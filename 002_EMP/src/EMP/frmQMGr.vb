@@ -64,6 +64,7 @@ Public Class frmQMGr
         End If
         If sfkey Is Nothing Then
             MsgBox("Error. Could not locate SMTP Queue settings - proprietary key")
+            swkey.Close()
             Exit Sub
         Else
             Try
@@ -82,6 +83,8 @@ Public Class frmQMGr
         End If
         If smtpkey Is Nothing Then
             MsgBox("Error. Could not locate SMTP Queue settings - smtp key")
+            sfkey.Close()
+            swkey.Close()
             Exit Sub
         Else
             spath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) + "\EMP\"
@@ -93,6 +96,9 @@ Public Class frmQMGr
             txtMaxThreads.Text = smtpkey.GetValue("MaxThreads", "20")
             ' A missing value counts as "yes"; any stored value other than "yes" clears the box.
             chkSave.Checked = IIf(smtpkey.GetValue("SaveSent", "yes") = "yes", True, False)
+            smtpkey.Close()
+            sfkey.Close()
+            swkey.Close()
         End If
 
     End Sub
@@ -104,6 +110,10 @@ Public Class frmQMGr
         ' Registry key names are case-insensitive, so this is the same SMTPQ key that LoadSettings
         ' opens or creates when the form is shown.
         openKey = baseKey.OpenSubKey("SOFTWARE\Chilkat Software, Inc.\SmtpQ", True)
+        If openKey Is Nothing Then
+            MsgBox("Error. Could not locate SMTP Queue settings - smtp key")
+            Exit Sub
+        End If
 
         openKey.SetValue("QueueDir", txtQDir.Text)
         openKey.SetValue("LogDir", txtLogDir.Text)
@@ -111,6 +121,7 @@ Public Class frmQMGr
         openKey.SetValue("UndelivDir", txtUndDir.Text)
         openKey.SetValue("MaxThreads", txtMaxThreads.Text)
         openKey.SetValue("SaveSent", IIf(chkSave.Checked = True, "yes", "no"))
+        openKey.Close()
 
     End Sub
 
