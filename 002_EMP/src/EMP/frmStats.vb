@@ -47,11 +47,11 @@ Public Class frmStats
         ' ContentLength must equal the encoded byte count and be set before GetRequestStream, or
         ' the request fails.
         Request.ContentLength = EncodedPostData.Length
-        PostStream = Request.GetRequestStream()
-        PostStream.Write(EncodedPostData, 0, EncodedPostData.Length)
-        ' The body is sent only once this stream is closed, so it must close before GetResponse.
-        PostStream.Close()
         Try
+            PostStream = Request.GetRequestStream()
+            PostStream.Write(EncodedPostData, 0, EncodedPostData.Length)
+            ' The body is sent only once this stream is closed, so it must close before GetResponse.
+            PostStream.Close()
             ' GetResponse also throws for non-success HTTP status codes, so server errors end up
             ' in this Catch too.
             Response = DirectCast(Request.GetResponse(), HttpWebResponse)
@@ -64,7 +64,11 @@ Public Class frmStats
         ds = New DataSet
         ' ReadXml infers tables from the element names, so Tables(0) is named after the first
         ' repeating element; that name is what the "errors" check below compares against.
-        ds.ReadXml(Response.GetResponseStream)
+        Try
+            ds.ReadXml(Response.GetResponseStream)
+        Finally
+            Response.Close()
+        End Try
         ' The tag becomes the default export file name, e.g. "unsubscribes.txt".
         dg.Tag = "unsubscribes"
 
@@ -144,10 +148,10 @@ Public Class frmStats
         EncodedPostData = Encoding.UTF8.GetBytes(PostDataString)
         Request.ContentType = "application/x-www-form-urlencoded"
         Request.ContentLength = EncodedPostData.Length
-        PostStream = Request.GetRequestStream()
-        PostStream.Write(EncodedPostData, 0, EncodedPostData.Length)
-        PostStream.Close()
         Try
+            PostStream = Request.GetRequestStream()
+            PostStream.Write(EncodedPostData, 0, EncodedPostData.Length)
+            PostStream.Close()
             Response = DirectCast(Request.GetResponse(), HttpWebResponse)
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -156,7 +160,11 @@ Public Class frmStats
             Exit Sub
         End Try
         ds = New DataSet
-        ds.ReadXml(Response.GetResponseStream)
+        Try
+            ds.ReadXml(Response.GetResponseStream)
+        Finally
+            Response.Close()
+        End Try
         dg.Tag = "opens"
 
         If clsDB.blnDatasetIsEmpty(ds) = False Then
@@ -327,10 +335,10 @@ Public Class frmStats
         EncodedPostData = Encoding.UTF8.GetBytes(PostDataString)
         Request.ContentType = "application/x-www-form-urlencoded"
         Request.ContentLength = EncodedPostData.Length
-        PostStream = Request.GetRequestStream()
-        PostStream.Write(EncodedPostData, 0, EncodedPostData.Length)
-        PostStream.Close()
         Try
+            PostStream = Request.GetRequestStream()
+            PostStream.Write(EncodedPostData, 0, EncodedPostData.Length)
+            PostStream.Close()
             Response = DirectCast(Request.GetResponse(), HttpWebResponse)
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -339,7 +347,11 @@ Public Class frmStats
             Exit Sub
         End Try
         ds = New DataSet
-        ds.ReadXml(Response.GetResponseStream)
+        Try
+            ds.ReadXml(Response.GetResponseStream)
+        Finally
+            Response.Close()
+        End Try
         dg.Tag = "bounce"
 
         If clsDB.blnDatasetIsEmpty(ds) = False Then
@@ -423,8 +435,9 @@ Public Class frmStats
             sw = New StreamWriter(sdSave.FileName)
         Catch e1 As Exception
             ex = e1
+            MsgBox(e1.Message)
         End Try
-        ' If the file cannot be opened, the export stops without a message.
+        ' If the file cannot be opened, the export stops after showing the error.
         If sw Is Nothing Then Exit Sub
         ' Rows come from the dataset in load order, not in the grid's sort order.
         For Each dr In ds.Tables(0).Rows
