@@ -76,9 +76,9 @@ Public Class frmTest
 
                 ' Icon 2 marks success and 3 marks failure. A line matching neither keyword has no
                 ' icon.
-                If s.IndexOf("success") > 0 Then
+                If s.IndexOf("success") >= 0 Then
                     lviLog.ImageIndex = 2
-                ElseIf s.IndexOf("Failed") > 0 Then
+                ElseIf s.IndexOf("Failed") >= 0 Then
                     lviLog.ImageIndex = 3
                 End If
 
@@ -120,11 +120,14 @@ Public Class frmTest
 
             lstResults.Items.Clear()
 
-            ' Credentials are set only when auth is required. Nothing here clears ones left by an
-            ' earlier test on this mailman.
+            ' Credentials are set only when auth is required. Otherwise any left by an earlier
+            ' test on this mailman are cleared.
             If sAuthReq = True Then
                 mailman.SmtpUsername = sUsername
                 mailman.SmtpPassword = sPwd
+            Else
+                mailman.SmtpUsername = ""
+                mailman.SmtpPassword = ""
             End If
 
             blnResult = mailman.VerifySmtpLogin()
@@ -154,13 +157,13 @@ Public Class frmTest
                 lviLog = New ListViewItem
 
                 ' The first matching keyword wins: 2 connected, 0 response, 1 sending, 3 failed.
-                If s.IndexOf("CONNECTED") > 0 Then
+                If s.IndexOf("CONNECTED") >= 0 Then
                     lviLog.ImageIndex = 2
-                ElseIf s.IndexOf("Response") > 0 Then
+                ElseIf s.IndexOf("Response") >= 0 Then
                     lviLog.ImageIndex = 0
-                ElseIf s.IndexOf("sending") > 0 Then
+                ElseIf s.IndexOf("sending") >= 0 Then
                     lviLog.ImageIndex = 1
-                ElseIf s.IndexOf("Failed") > 0 Then
+                ElseIf s.IndexOf("Failed") >= 0 Then
                     lviLog.ImageIndex = 3
                 End If
 
