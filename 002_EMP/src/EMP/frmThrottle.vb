@@ -22,9 +22,9 @@ Public Class frmThrottle
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
-        ' Non-numeric text is reported as 0. Numeric text is converted to Integer when raised, so
-        ' "2.5" arrives as 2.
-        If IsNumeric(txtNumber.Text) = False Then txtNumber.Text = 0
+        ' Non-numeric or out-of-range text is reported as 0. Numeric text is converted to Integer
+        ' when raised, so "2.5" arrives as 2.
+        If IsNumeric(txtNumber.Text) = False OrElse CDbl(txtNumber.Text) < Integer.MinValue OrElse CDbl(txtNumber.Text) > Integer.MaxValue Then txtNumber.Text = 0
         RaiseEvent done(chkThrottle.Checked, txtNumber.Text)
         Me.Hide()
     End Sub

@@ -138,6 +138,12 @@ Public Class CampaignTests
         Assert.True(c.ThrottleEnabled)
         Assert.Equal(120, c.ThrottleNumber)
         Assert.Equal(3600, c.ThrottleEvery)
+
+        ' a number past the Integer range keeps the stored one, as text that is no number does
+        wiz.frmThrottle.Show()
+        wiz.frmThrottle.txtNumber.Text = "99999999999"
+        Click(wiz.frmThrottle.btnSave)
+        Assert.Equal(120, clsDB.GetCampaign(wiz.CampaignID).ThrottleNumber)
     End Sub
 
     <Fact>
