@@ -38,8 +38,9 @@ Friend Class frmUpgrade
             Process.Start(psiSub)
         Catch ex As Exception
             lblText.Text = "Could not open web browser. Please open your web browser and go to http://www.vendor-site.example/support.htm."
+            Exit Sub
         End Try
-        ' The form hides whether or not the browser started.
+        ' The form hides only when the browser started; on failure it stays open to show the message.
         Me.Hide()
     End Sub
 
@@ -116,6 +117,7 @@ Friend Class frmUpgrade
             Process.Start(psiSub)
         Catch ex As Exception
             lblText.Text = "Could not open web browser. Please open your web browser and go to http://www.vendor-site.example/support.htm."
+            Exit Sub
         End Try
         Me.Hide()
     End Sub
