@@ -200,6 +200,9 @@ Public Class MailSender
             End If
         Catch ex As Exception
             worker.ReportProgress(0, "Did not connect to SMTP Server: " + ex.Message.Replace("smtp.sendgrid.net", "smtp.sendhost.example"))
+            worker.ReportProgress(2)
+            worker.ReportProgress(4)
+            e.Cancel = True
             Exit Sub
         End Try
         ' The verification connection is closed here. A failure to close is ignored because
@@ -260,6 +263,7 @@ Public Class MailSender
             dsContacts = clsDB.Get100ContactsForCampaign(intSavedMessageID, intCampaignid, intContactID)
             ' An empty batch ends the run here, before the per-batch and campaign summaries.
             If clsDB.blnDatasetIsEmpty(dsContacts) Then
+                mailman.CloseSmtpConnection()
                 Exit Sub
             End If
             intBatchSize = dsContacts.Tables(0).Rows.Count
@@ -324,9 +328,9 @@ Public Class MailSender
                     If clsVersionInfo.TheVersion = 4 Then
                         sbUniqueArgs.Append("{""unique_args"":{""campaignid"":""###campaignid###"",""campaignname"":""###campaignname###"",""listid"":""###listid###"",""listname"":""###listname###"",""contactid"":""###contactid###""}}")
                         sbUniqueArgs.Replace("###campaignid###", clsCampaign.CampaignID)
-                        sbUniqueArgs.Replace("###campaignname###", clsCampaign.CampaignName)
+                        sbUniqueArgs.Replace("###campaignname###", clsCampaign.CampaignName.Replace("\", "\\").Replace("""", "\"""))
                         sbUniqueArgs.Replace("###listid###", intGrouPID)
-                        sbUniqueArgs.Replace("###listname###", strGroupName)
+                        sbUniqueArgs.Replace("###listname###", strGroupName.Replace("\", "\\").Replace("""", "\"""))
                         sbUniqueArgs.Replace("###contactid###", intContactID)
 
                         'Set X-SMTPAPI object
@@ -335,13 +339,13 @@ Public Class MailSender
                         If clsCampaign.OpenTracking Then
                             Debug.Print("Open tracking:" & clsCampaign.OpenTracking)
                             sbTracking.Append("<img src=""http://app.sendhost.example/events/open.aspx")
-                            sbTracking.Append("?uid=" + clsSettings.SMTPUserName)
+                            sbTracking.Append("?uid=" + HttpUtility.UrlEncode(clsSettings.SMTPUserName))
                             sbTracking.Append("&cid=" & clsCampaign.CampaignID)
-                            sbTracking.Append("&cname=" + clsCampaign.CampaignName)
+                            sbTracking.Append("&cname=" + HttpUtility.UrlEncode(clsCampaign.CampaignName))
                             sbTracking.Append("&lid=" & intGrouPID)
-                            sbTracking.Append("&lname=" + strGroupName)
+                            sbTracking.Append("&lname=" + HttpUtility.UrlEncode(strGroupName))
                             sbTracking.Append("&pid=" & intContactID)
-                            sbTracking.Append("&e=" + dr.Item("Email").ToString)
+                            sbTracking.Append("&e=" + HttpUtility.UrlEncode(dr.Item("Email").ToString))
                             ' Closes the src attribute's quote and the img tag.
                             sbTracking.Append("""" + " />")
 
@@ -415,6 +419,9 @@ Public Class MailSender
                     ' cancels the run. That recipient's result is not saved.
                     If intFailureBatch > 25 Then
                         worker.ReportProgress(0, "Cancelling campaign due to a high number of send failures. Check your connection to the  mail server and that you have not exceeded email sending limits.")
+                        UpdateStatus(clsCampaign, Campaign.enumStatus.Cancelled)
+                        worker.ReportProgress(2)
+                        mailman.CloseSmtpConnection()
                         e.Cancel = True
                         Exit Sub
                     End If
@@ -465,6 +472,7 @@ Public Class MailSender
                     UpdateStatus(clsCampaign, Campaign.enumStatus.Cancelled)
                     worker.ReportProgress(2)
                     e.Cancel = True
+                    mailman.CloseSmtpConnection()
                     Exit Sub
                 End If
             Next
@@ -481,6 +489,7 @@ Public Class MailSender
             clsDB.InsertSavedToSent(intSavedMessageID)
             worker.ReportProgress(0, "Campaign " + Chr(34) & clsCampaign.CampaignName & Chr(34) & " complete.  Successful: " & dblSuccess.ToString & "  |  Failed: " & dblFailures.ToString & "  |  Duplicates: " & dblDuplicates.ToString & vbCrLf)
         End If
+        mailman.CloseSmtpConnection()
 
     End Sub
 

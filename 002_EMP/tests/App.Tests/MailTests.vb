@@ -151,4 +151,18 @@ Public Class MailTests
         Assert.Equal(Campaign.enumStatus.Cancelled, clsDB.GetCampaign(intID).Status)
         Assert.Contains("Cancel request sent.", sbLog.ToString)
     End Sub
+
+    <Fact>
+    Public Sub ManySendFailuresCancelTheCampaign()
+        Dim intMessageID As Integer
+        Dim intID As Integer = NewCampaign(intMessageID)
+        For i As Integer = 1 To 26
+            clsDB.SaveContact(New Contact With {.ID = -1, .GroupID = clsDB.GetGroupByName("A").ID, .Email = "bad" & i & "@example.test", .Subscribed = True})
+        Next
+        sink.RefuseTo = "bad"
+        Send(intID, intMessageID)
+
+        Assert.Contains("high number of send failures", sbLog.ToString)
+        Assert.Equal(Campaign.enumStatus.Cancelled, clsDB.GetCampaign(intID).Status)
+    End Sub
 End Class
