@@ -299,7 +299,7 @@ Partial Class frmSMTPSettings
         '
         Me.btnTest.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
         Me.btnTest.BackColor = System.Drawing.Color.FromArgb(205, 208, 213)
-        Me.btnTest.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnTest.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnTest.Location = New System.Drawing.Point(336, 57)
         Me.btnTest.Name = "btnTest"
         Me.btnTest.Size = New System.Drawing.Size(40, 20)
