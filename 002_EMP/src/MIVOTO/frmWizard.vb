@@ -5,6 +5,7 @@ Public Class frmWizard
     Private clsVersion As New VersionInfo
     Private blnValidConnection As Boolean
     Private intAttempts As Integer
+    Private frmShownTest As frmTest
 
     Private Sub Wizard1_CancelButtonClick(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Wizard1.CancelButtonClick
         Me.Close()
@@ -92,6 +93,7 @@ Public Class frmWizard
         frm.sSSL = chkSMTPSSL.Checked
         frm.sTLS = chkSMTPTLS.Checked
         frm.Visible = blnVisible
+        If blnVisible Then frmShownTest = frm
         ' Lets the test window paint before doSMTPtest runs.
         Application.DoEvents()
 
@@ -134,7 +136,7 @@ Public Class frmWizard
                     clsQuota.TotalEmails = CInt((ComboBox1.Text))
                     If clsQuota.blnTimeToReset Then clsQuota.DoReset()
 
-                    frmTest.Hide()
+                    If frmShownTest IsNot Nothing Then frmShownTest.Hide()
                     SaveSetting("MIVOTO", "Settings", "Valid", "1")
                     SaveSetting("MIVOTO", "Settings", "EmailsPerMonth", ComboBox1.Text)
                     ' Stores the number of the month after the current one, e.g. 4 when run in
@@ -149,7 +151,7 @@ Public Class frmWizard
                     ' intAttempts counts failures for this form instance, so the sixth failed test
                     ' ends the whole program through End.
                     If intAttempts > 5 Then
-                        frmTest.Hide()
+                        If frmShownTest IsNot Nothing Then frmShownTest.Hide()
                         Me.Hide()
                         MsgBox("Too many invalid login attempts. Please contact support.")
                         SaveSetting("MIVOTO", "Settings", "Valid", "0")
