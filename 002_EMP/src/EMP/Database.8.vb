@@ -101,12 +101,12 @@ Partial Public Class Database
         Catch ex As Exception
         End Try
         If dsGroups IsNot Nothing Then
-        For Each drGroups In dsGroups.Tables(0).Rows
-            Dim clsGroup As New Group
-            clsGroup.ID = CInt((drGroups("ID")).ToString)
-            clsGroup.Name = drGroups("Name").ToString
-            clsMessage.Groups.Add(clsGroup)
-        Next
+            For Each drGroups In dsGroups.Tables(0).Rows
+                Dim clsGroup As New Group
+                clsGroup.ID = CInt((drGroups("ID")).ToString)
+                clsGroup.Name = drGroups("Name").ToString
+                clsMessage.Groups.Add(clsGroup)
+            Next
         End If
         Return clsMessage
 
