@@ -651,7 +651,7 @@ campaignend:
         Dim str1 As String = strCharset.Substring(intFirstPos + 1, intSecondPos - intFirstPos - 1)
         Return str1
     End Function
-    Private Function JsonEscape(ByVal strValue As String) As String
+    Friend Shared Function JsonEscape(ByVal strValue As String) As String
         If strValue Is Nothing Then Return strValue
         Return strValue.Replace("\", "\\").Replace("""", "\""")
     End Function

@@ -328,9 +328,9 @@ Public Class MailSender
                     If clsVersionInfo.TheVersion = 4 Then
                         sbUniqueArgs.Append("{""unique_args"":{""campaignid"":""###campaignid###"",""campaignname"":""###campaignname###"",""listid"":""###listid###"",""listname"":""###listname###"",""contactid"":""###contactid###""}}")
                         sbUniqueArgs.Replace("###campaignid###", clsCampaign.CampaignID)
-                        sbUniqueArgs.Replace("###campaignname###", clsCampaign.CampaignName.Replace("\", "\\").Replace("""", "\"""))
+                        sbUniqueArgs.Replace("###campaignname###", EMP.Queue.JsonEscape(clsCampaign.CampaignName))
                         sbUniqueArgs.Replace("###listid###", intGrouPID)
-                        sbUniqueArgs.Replace("###listname###", strGroupName.Replace("\", "\\").Replace("""", "\"""))
+                        sbUniqueArgs.Replace("###listname###", EMP.Queue.JsonEscape(strGroupName))
                         sbUniqueArgs.Replace("###contactid###", intContactID)
 
                         'Set X-SMTPAPI object
