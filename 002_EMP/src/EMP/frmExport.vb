@@ -97,10 +97,6 @@ Public Class frmExport
         End Select
     End Sub
 
-    Private Sub txtDelimiter_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDelimiter.KeyPress
-        strDelimiter = txtDelimiter.Text
-    End Sub
-
     Private Sub txtDelimiter_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDelimiter.TextChanged
         strDelimiter = txtDelimiter.Text
     End Sub
