@@ -196,7 +196,7 @@ namespace Emp
                     case "资金计划": r = from a in db.资金计划 where a.ID == di && a.gz == gz select a; break;
                     case "结审单": r = from a in db.结审单 where a.ID == di && a.gz == gz select a; break;
                     case "付审单": r = from a in db.付审单 where a.ID == di && a.gz == gz select a; break;
-                    case "发票": r = from a in db.付审单 where a.ID == di && a.gz == gz select a; break;
+                    case "发票": r = from a in db.发票 where a.ID == di && a.gz == gz select a; break;
                     case "单": r = from a in db.单 where a.ID == di && a.gz == gz select a; break;
                     case "单请": r = from a in db.单请 where a.ID == di && a.gz == gz select a; break;
                     case "印章": r = from a in db.印章 where a.ID == di && a.gz == gz select a; break;
@@ -241,7 +241,7 @@ namespace Emp
                                 a.资源编号,
                                 a.名称与规格,
                                 a.单位,
-                                项目 = (a.名称与规格 + " (" + a.需用量 + a.单位 + "x" + (a.单价 == null ? 0 : a.单价) + "元)").Replace("0.0000", " "),
+                                项目 = (a.名称与规格 + " (" + a.需用量 + a.单位 + "x" + (a.单价 == null ? 0 : a.单价) + "元)").Replace("x0.0000元", "x 元"),
                                 数量 = a.需用量,a.单价,a.合价,a.备注,
                                 科目 = a.资源编号
                             };
@@ -344,6 +344,7 @@ namespace Emp
             string rt = "";
             try
             {
+                if (Session["姓名"] == null) throw new Exception("未登录");
                 string tn = tableName(gz);
                 var r = from a in db.附件
                         where a.表 == tn && a.ri == di
@@ -368,6 +369,7 @@ namespace Emp
             string rt = "";
             try
             {
+                if (Session["姓名"] == null) throw new Exception("未登录");
                 var r = (from a in db.附件 where a.ID == id select new { a.文件 }).First();
                 
                 Context.Response.ContentType = "application/octet-stream";
@@ -413,6 +415,7 @@ namespace Emp
             js = null;
             try  //Web 函数可以有多个签名，这里注意参数个数
             {
+                if (!object.Equals(Session["姓名"], qzr)) throw new Exception("签字人须为登录职员");   //只能以 Login 登录的本人签名
                 db.QianYes(id, qzr, ref dqgw,ref js, qpyj, true);  //最后参数指出是否允许跨步
                 if (js==null)   //先判断是否存入 DateTime
                 {
@@ -443,6 +446,7 @@ namespace Emp
             
             try  //Web 函数可以有多个签名，这里注意参数个数
             {
+                if (!object.Equals(Session["姓名"], qzr)) throw new Exception("签字人须为登录职员");
                 db.QianNo(id, qzr, ref xh, ref dqgw, qpyj, true);  //最后参数指出是否允许跨步
                 if (xh == null||xh==0)
                 { rt = "错误:撤销失败！"; }

@@ -35,9 +35,12 @@ public class RoutinesTests
         return f.ID;
     }
 
-    string Call(string method, string query)
+    // xm: the staff member signed in through Talraria's Login first, as the signer must be
+    string Call(string method, string query, string xm = null)
     {
-        return Site.Text(site.Client().GetAsync("/Talraria.asmx/" + method + "?" + query).Result);
+        var c = site.Client();
+        if (xm != null) c.GetAsync("/Talraria.asmx/Login?uid=" + U(xm) + "&pwd=123").Wait();
+        return Site.Text(c.GetAsync("/Talraria.asmx/" + method + "?" + query).Result);
     }
 
     JArray Steps(int di)
@@ -76,17 +79,29 @@ public class RoutinesTests
     {
         int di = NewDocument();
         var s = Steps(di);
-        Assert.Contains("\"待签岗位\":\"经理\"", Call("QianYes", "id=" + s[0]["ID"] + "&qzr=" + U("李四") + "&qpyj=" + U("同意")));
+        Assert.Contains("\"待签岗位\":\"经理\"", Call("QianYes", "id=" + s[0]["ID"] + "&qzr=" + U("李四") + "&qpyj=" + U("同意"), "李四"));
         s = Steps(di);
         Assert.Equal("李四", (string)s[0]["签字人"]);
         Assert.True((bool)s[1]["待签"]);
         Assert.Null(Db().文件.Single(x => x.ID == di).签批日期);
 
-        Assert.Contains("\"结果\":\"已签\"", Call("QianYes", "id=" + s[1]["ID"] + "&qzr=" + U("张三") + "&qpyj=" + U("签发")));
+        Assert.Contains("\"结果\":\"已签\"", Call("QianYes", "id=" + s[1]["ID"] + "&qzr=" + U("张三") + "&qpyj=" + U("签发"), "张三"));
         var f = Db().文件.Single(x => x.ID == di);
         Assert.NotNull(f.签批日期);
         Assert.False(f.待签.Value);
-        Assert.Equal("签名失败！", Call("QianYes", "id=" + s[1]["ID"] + "&qzr=" + U("张三") + "&qpyj=x"));
+        Assert.Equal("签名失败！", Call("QianYes", "id=" + s[1]["ID"] + "&qzr=" + U("张三") + "&qpyj=x", "张三"));
+    }
+
+    [Fact]
+    public void QianYes_and_QianNo_sign_only_in_the_signed_in_staff_members_name()
+    {
+        int di = NewDocument();
+        var id = Steps(di)[0]["ID"];
+        Assert.Equal("错误:签字人须为登录职员", Call("QianYes", "id=" + id + "&qzr=" + U("李四") + "&qpyj=x"));
+        Assert.Equal("错误:签字人须为登录职员", Call("QianYes", "id=" + id + "&qzr=" + U("李四") + "&qpyj=x", "王五"));
+        Assert.Null((string)Steps(di)[0]["签字人"]);
+        Call("QianYes", "id=" + id + "&qzr=" + U("李四") + "&qpyj=" + U("同意"), "李四");
+        Assert.Equal("错误:签字人须为登录职员", Call("QianNo", "id=" + id + "&qzr=" + U("李四") + "&qpyj=x", "王五"));
     }
 
     [Fact]
@@ -94,9 +109,9 @@ public class RoutinesTests
     {
         int di = NewDocument();
         var id = Steps(di)[0]["ID"];
-        Call("QianYes", "id=" + id + "&qzr=" + U("李四") + "&qpyj=" + U("同意"));
-        Assert.Equal("错误:撤销失败！", Call("QianNo", "id=" + id + "&qzr=" + U("张三") + "&qpyj=x"));
-        Assert.Contains("\"序号\":1,\"待签岗位\":\"办公室主任\"", Call("QianNo", "id=" + id + "&qzr=" + U("李四") + "&qpyj=" + U("撤回")));
+        Call("QianYes", "id=" + id + "&qzr=" + U("李四") + "&qpyj=" + U("同意"), "李四");
+        Assert.Equal("错误:撤销失败！", Call("QianNo", "id=" + id + "&qzr=" + U("张三") + "&qpyj=x", "张三"));
+        Assert.Contains("\"序号\":1,\"待签岗位\":\"办公室主任\"", Call("QianNo", "id=" + id + "&qzr=" + U("李四") + "&qpyj=" + U("撤回"), "李四"));
         var s = Steps(di);
         Assert.Equal(new[] { true, false }, s.Select(x => (bool)x["待签"]));
         Assert.Null((string)s[0]["签字人"]);
@@ -106,7 +121,7 @@ public class RoutinesTests
     public void An_unknown_document_has_no_chain_and_its_step_cannot_be_signed()
     {
         Assert.Empty(Steps(999999));
-        Assert.Equal("签名失败！", Call("QianYes", "id=999999&qzr=" + U("李四") + "&qpyj=x"));
+        Assert.Equal("签名失败！", Call("QianYes", "id=999999&qzr=" + U("李四") + "&qpyj=x", "李四"));
     }
 
     [Fact]

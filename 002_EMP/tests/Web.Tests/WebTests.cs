@@ -23,11 +23,14 @@ public class WebTests
     }
 
     [Fact]
-    public void Index_sends_a_signed_out_visitor_to_the_login_page()
+    public void Home_sends_a_signed_out_visitor_to_the_login_page()
     {
-        var r = site.Client().GetAsync("/Home/Index").Result;
-        Assert.Equal(HttpStatusCode.Redirect, r.StatusCode);
-        Assert.Equal("/Account/Login", r.Headers.Location.OriginalString);
+        foreach (var p in new[] { "Index", "rJzPz", "rZyRz", "WorkTree2" })
+        {
+            var r = Site.Post(site.Client(), "/Home/" + p);
+            Assert.Equal(HttpStatusCode.Redirect, r.StatusCode);
+            Assert.Equal("/Account/Login", r.Headers.Location.OriginalString);
+        }
     }
 
     [Fact]
@@ -50,7 +53,7 @@ public class WebTests
     [Fact]
     public void Pages_render()
     {
-        var c = site.Client();
+        var c = SignedIn();
         foreach (var p in new[] { "About", "Contact", "ZyRz", "JzPz", "First", "ZgTree", "Working" })
             Assert.Equal(HttpStatusCode.OK, c.GetAsync("/Home/" + p).Result.StatusCode);
         Assert.Contains("Your contact page.", Site.Text(c.GetAsync("/Home/Contact").Result));
@@ -59,13 +62,13 @@ public class WebTests
     [Fact]
     public void QjTree_lists_the_periods()
     {
-        Assert.Contains("2014年1季度", Site.Text(site.Client().GetAsync("/Home/QjTree").Result));
+        Assert.Contains("2014年1季度", Site.Text(SignedIn().GetAsync("/Home/QjTree").Result));
     }
 
     [Fact]
     public void GwUpdate_switches_the_position_First_shows()
     {
-        var c = site.Client();
+        var c = SignedIn();
         Assert.Equal("1", Site.Text(Site.Post(c, "/Home/GwUpdate", "GwMc", "项目经理", "BmMc", "工程部", "DwJc", "一分公司")));
         Assert.Contains("<input name=\"GwMc\" value=\"项目经理\" />", Site.Text(c.GetAsync("/Home/First").Result));
     }
@@ -125,6 +128,14 @@ public class WebTests
         return f;
     }
 
+    // signed in as the mini-program does (Weixin/Login; Talraria's Login keeps the same 姓名)
+    HttpClient WxSignedIn()
+    {
+        var c = site.Client();
+        c.GetAsync("/Weixin/Login?uxm=" + Xm + "&pwd=" + Pw).Wait();
+        return c;
+    }
+
     static 附件 NewAttachment()
     {
         var db = Site.Db();
@@ -163,35 +174,40 @@ public class WebTests
     public void Weixin_FuJian_lists_a_documents_attachments()
     {
         var a = NewAttachment();
-        Assert.Contains("\"mc\":\"a.txt\"", Site.Text(site.Client().GetAsync("/Weixin/FuJian?gz=11&di=" + a.ri).Result));
-        Assert.Equal("{\"ID\":-1}", Site.Text(site.Client().GetAsync("/Weixin/FuJian?gz=99&di=" + a.ri).Result));
+        var c = WxSignedIn();
+        Assert.Contains("\"mc\":\"a.txt\"", Site.Text(c.GetAsync("/Weixin/FuJian?gz=11&di=" + a.ri).Result));
+        Assert.Equal("{\"ID\":-1}", Site.Text(c.GetAsync("/Weixin/FuJian?gz=99&di=" + a.ri).Result));
+        Assert.Equal("{\"ID\":-1}", Site.Text(site.Client().GetAsync("/Weixin/FuJian?gz=11&di=" + a.ri).Result));
     }
 
     [Fact]
     public void Weixin_FuJianA_gives_the_bytes()
     {
         var a = NewAttachment();
-        Assert.Equal(new byte[] { 1, 2, 0 }, site.Client().GetAsync("/Weixin/FuJianA?id=" + a.ID).Result.Content.ReadAsByteArrayAsync().Result);
+        Assert.Equal(new byte[] { 1, 2, 0 }, WxSignedIn().GetAsync("/Weixin/FuJianA?id=" + a.ID).Result.Content.ReadAsByteArrayAsync().Result);
     }
 
     [Fact]
     public void Talraria_FuJian_lists_a_documents_attachments()
     {
         var a = NewAttachment();
-        Assert.StartsWith("附件:[{\"ID\":" + a.ID, Site.Text(site.Client().GetAsync("/Talraria.asmx/FuJian?gz=11&di=" + a.ri).Result));
+        var c = site.Client();
+        Assert.Equal("错误:未登录", Site.Text(c.GetAsync("/Talraria.asmx/FuJian?gz=11&di=" + a.ri).Result));
+        c.GetAsync("/Talraria.asmx/Login?uid=" + U(Xm) + "&pwd=" + Pw).Wait();
+        Assert.StartsWith("附件:[{\"ID\":" + a.ID, Site.Text(c.GetAsync("/Talraria.asmx/FuJian?gz=11&di=" + a.ri).Result));
     }
 
     [Fact]
     public void Talraria_FuJianA_gives_the_bytes()
     {
         var a = NewAttachment();
-        Assert.Equal(new byte[] { 1, 2, 0 }, site.Client().GetAsync("/Talraria.asmx/FuJianA?id=" + a.ID).Result.Content.ReadAsByteArrayAsync().Result);
+        Assert.Equal(new byte[] { 1, 2, 0 }, WxSignedIn().GetAsync("/Talraria.asmx/FuJianA?id=" + a.ID).Result.Content.ReadAsByteArrayAsync().Result);
     }
 
     [Fact]
     public void WorkTree_gives_the_roots_then_the_children()
     {
-        var c = site.Client();
+        var c = SignedIn();
         Assert.Contains("{\"id\":\"01\",\"text\":\"行政\",\"state\":\"closed\"}", Site.Text(Site.Post(c, "/Home/WorkTree")));
         Assert.Contains("{\"id\":\"0101\",\"text\":\"文件\",\"state\":\"open\"}", Site.Text(Site.Post(c, "/Home/WorkTree", "ID", "01")));
     }
@@ -199,13 +215,13 @@ public class WebTests
     [Fact]
     public void WorkTree2_gives_the_whole_tree()
     {
-        Assert.Contains("{\"id\":\"01\",\"text\":\"行政\",\"children\":[{\"id\":\"0101\",\"text\":\"文件\"}", Site.Text(site.Client().GetAsync("/Home/WorkTree2").Result));
+        Assert.Contains("{\"id\":\"01\",\"text\":\"行政\",\"children\":[{\"id\":\"0101\",\"text\":\"文件\"}", Site.Text(SignedIn().GetAsync("/Home/WorkTree2").Result));
     }
 
     [Fact]
     public void rTrZg_gives_a_units_staff()
     {
-        Assert.Contains("\"text\":\"李四\",\"state\":\"open\"", Site.Text(Site.Post(site.Client(), "/Home/rTrZg", "ID", "0101")));
+        Assert.Contains("\"text\":\"李四\",\"state\":\"open\"", Site.Text(Site.Post(SignedIn(), "/Home/rTrZg", "ID", "0101")));
     }
 
     [Fact]
@@ -215,7 +231,7 @@ public class WebTests
         var g = new 工程 { gz = 21, 编号 = "G1", 日期 = DateTime.Today, 简称 = "一号楼", 分子ID = "0101" };
         db.工程.InsertOnSubmit(g);
         db.SubmitChanges();
-        var ids = JArray.Parse(Site.Text(Site.Post(site.Client(), "/Home/rTrZg", "ID", "0101"))).Select(x => (string)x["id"]).ToList();
+        var ids = JArray.Parse(Site.Text(Site.Post(SignedIn(), "/Home/rTrZg", "ID", "0101"))).Select(x => (string)x["id"]).ToList();
         Assert.Contains("0101." + g.ID, ids);
         Assert.Equal(ids.Count, ids.Distinct().Count());
     }
@@ -255,6 +271,13 @@ public class WebTests
     {
         var r = Site.Text(Site.Post(SignedIn("王五"), "/Home/rZyRz", "page", "1", "rows", "10"));
         Assert.Contains("\"日期\":\"" + DateTime.Today.ToString("yyyy-MM-dd dddd", new System.Globalization.CultureInfo("zh-CN")) + "\",\"姓名\":\"王五\"", r);
+        // a staff member with no log yet starts from today
+        var db = Site.Db();
+        var y = new 职员 { 姓名 = "赵" + (db.职员.Count() + 1), PW = Pw };
+        db.职员.InsertOnSubmit(y);
+        db.SubmitChanges();
+        r = Site.Text(Site.Post(SignedIn(y.姓名), "/Home/rZyRz", "page", "1", "rows", "10"));
+        Assert.Contains("\"日期\":\"" + DateTime.Today.ToString("yyyy-MM-dd dddd", new System.Globalization.CultureInfo("zh-CN")) + "\",\"姓名\":\"" + y.姓名 + "\"", r);
     }
 
     [Fact]
@@ -273,7 +296,7 @@ public class WebTests
             db.凭证.InsertOnSubmit(new 凭证 { gz = 46, 编号 = "P" + i, 日期 = DateTime.Today, 摘要 = "摘要" + i, 借方 = 10 });
         db.SubmitChanges();
         int n = db.凭证.Count();
-        var r = Site.Text(Site.Post(site.Client(), "/Home/rJzPz", "page", n.ToString(), "rows", "1"));
+        var r = Site.Text(Site.Post(SignedIn(), "/Home/rJzPz", "page", n.ToString(), "rows", "1"));
         Assert.Equal("{\"total\":" + n + ",\"rows\":[{\"编号\":\"P1\",\"摘要\":\"摘要1\",\"借方\":10.0000}]}", r);
     }
 
@@ -312,6 +335,12 @@ public class WebTests
         var r = Call("DanJu", "gz=51&di=" + d.ID);
         Assert.StartsWith("单:[{", r);
         Assert.Contains("\"编号\":\"" + d.编号 + "\"", r);
+        // an invoice (gz 44) is read from its own table
+        var db = Site.Db();
+        var p = new 发票 { gz = 44, 编号 = "F" + Guid.NewGuid().ToString("N").Substring(0, 8), 日期 = DateTime.Today };
+        db.发票.InsertOnSubmit(p);
+        db.SubmitChanges();
+        Assert.Contains("\"编号\":\"" + p.编号 + "\"", Call("DanJu", "gz=44&di=" + p.ID));
     }
 
     [Fact]

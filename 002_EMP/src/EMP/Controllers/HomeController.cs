@@ -8,10 +8,10 @@ using System.Linq.Expressions;
 using Emp.Controllers.Filters;
 namespace Emp.Controllers
 {
+    [CheckLoginFilter]
     public class HomeController : Controller
     {
         EmpDC db=new EmpDC();
-        [CheckLoginFilter]
         public ActionResult Index()
         {
             return View();
@@ -87,7 +87,7 @@ namespace Emp.Controllers
         public ActionResult rZyRz()
         {
             int yId = Convert.ToInt32(Session["yId"]);
-            DateTime a0 = db.职员日志.Where(y => y.职员ID == yId).Select(y => y.日期).Max();
+            DateTime a0 = db.职员日志.Where(y => y.职员ID == yId).Select(y => (DateTime?)y.日期).Max() ?? DateTime.Today.AddDays(-1);
             for (DateTime b = a0.AddDays(1); b <= DateTime.Today.AddDays(4d); b = b.AddDays(1d))
             {
                 Emp.Models.职员日志 z = new Emp.Models.职员日志();

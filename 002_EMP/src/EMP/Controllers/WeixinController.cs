@@ -138,6 +138,7 @@ namespace Emp.Controllers
             string json = "";
             try
             {
+                if (Session["姓名"] == null) throw new Exception();
                 string tn = tableName(gz);
                 var data = db.附件.Where(a => a.表 == tn && a.ri == di).Select(a => new { a.ID, xh = a.序, mc = a.名称, rq = a.日期, dx = a.大小 });
                 json = new System.Web.Script.Serialization.JavaScriptSerializer().Serialize(data);
@@ -155,6 +156,7 @@ namespace Emp.Controllers
         {
             try
             {
+                if (Session["姓名"] == null) throw new Exception();
                 var data = db.附件.Where(a => a.ID == id).Select(a => new { a.文件 });
                 return File(data.First().文件.ToArray(), "application/octet-stream");
             }
