@@ -573,7 +573,7 @@ Public Class Queue
                         RaiseEvent SendMessage("Sent " & drContact.Item("Email").ToString(), 0)
                     End If
                     'Save the result for open tracking or failed email notification.
-                    RaiseEvent SaveResult(campaign.CampaignID, drContact.Item("Email").ToString(), True)
+                    RaiseEvent SaveResult(campaign.CampaignID, drContact.Item("Email").ToString(), success)
                     If blnThrottle = True Then
                         dblIntervalCount = dblIntervalCount + 1
                         ' Counts every attempt, failed or not. When MessagesBetweenInterval is 0

@@ -54,7 +54,8 @@ Partial Public Class frmCampaignWiz
 
         If clsMessage.MessageID = 0 Then
             'its a brand new message
-            Dim arrListGroups As New ArrayList
+            ' The groups SaveGroups has just filled are kept.
+            Dim arrListGroups As ArrayList = clsMessage.Groups
             Dim clsguid As New System.Guid
             'create a new guid
             clsguid = System.Guid.NewGuid()
@@ -423,8 +424,7 @@ Partial Public Class frmCampaignWiz
 
     ''' <summary>
     ''' Only the file name is kept in txtAttach, and RunTest rebuilds the path from the same
-    ''' Attachments folder. If a file of that name already exists, the IOException is swallowed, the
-    ''' older copy is kept and the name is still listed.
+    ''' Attachments folder. A file of that name already there is replaced by the one chosen.
     ''' </summary>
     Private Sub Attachfile()
         Dim fi As System.IO.FileInfo = Nothing
@@ -453,7 +453,7 @@ Partial Public Class frmCampaignWiz
                 End Try
 
                 Try
-                    System.IO.File.Copy(strFile, Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\emp\Attachments\" & fi.Name)
+                    System.IO.File.Copy(strFile, Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\emp\Attachments\" & fi.Name, True)
                 Catch ex As NullReferenceException
 
                 Catch ex As IO.IOException
@@ -489,6 +489,10 @@ Partial Public Class frmCampaignWiz
 
         'copy html and paste into plain text box
         wbRaw.DocumentText = GetHTML()
+        ' The page loads asynchronously; select-all and copy wait until it has.
+        Do While wbRaw.ReadyState <> WebBrowserReadyState.Complete
+            Application.DoEvents()
+        Loop
         wbRaw.Document.ExecCommand("SelectAll", False, Nothing)
         wbRaw.Document.ExecCommand("Copy", False, Nothing)
 

@@ -115,7 +115,15 @@ Public Class frmImportPaste
     End Sub
 
     Private Sub btnImport_Click(sender As System.Object, e As System.EventArgs) Handles btnImport.Click
-        SaveRecordsFromDataSet()
+        Try
+            SaveRecordsFromDataSet()
+        Catch ex As Exception
+            ' A value its column can't hold, or a failed insert: nothing is imported and the form
+            ' stays open with the pasted data.
+            clsDB.BatchMode = False
+            Me.Cursor = Cursors.Default
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     ' Imports records from the Data Table.
@@ -173,14 +181,14 @@ Public Class frmImportPaste
             For Each dc In dtContacts.Columns
                 strColName = dc.ColumnName
                 ' PreviewText names every column fieldN, so a column still holding such a name was
-                ' never mapped and is left out of the insert. Id and Subscribed are also kept out
-                ' of the list because Subscribed is always appended last.
+                ' never mapped and is left out of the insert. Id, GroupID and Subscribed are also
+                ' kept out of the list because GroupID and Subscribed are always appended last.
                 intPos = InStr(strColName, "field")
 
                 If intPos > 0 Then
                     recordCount = recordCount + 1
                 Else
-                    If strColName <> "Id" And strColName <> "Subscribed" Then
+                    If strColName <> "Id" And strColName <> "Subscribed" And strColName <> "GroupID" Then
                         strColList = strColList & strColName & ", "
                         strParamList = strParamList & "?, "
                     End If
@@ -226,7 +234,7 @@ Public Class frmImportPaste
                 intPos = InStr(strColName, "field")
 
                 If intPos <= 0 Then
-                    If strColName <> "Id" And strColName <> "Subscribed" Then
+                    If strColName <> "Id" And strColName <> "Subscribed" And strColName <> "GroupID" Then
                         ' OleDb ignores parameter names in text commands and binds by position, so
                         ' parameters must be added in the same column order used for strColList,
                         ' followed by GroupID and Subscribed to match the trailing "?, ?".
@@ -346,7 +354,7 @@ Public Class frmImportPaste
                     recordCount = recordCount + 1
                     saveColumn = saveColumn & strColName & vbCrLf
                 Else
-                    If strColName <> "Id" And strColName <> "Subscribed" Then
+                    If strColName <> "Id" And strColName <> "Subscribed" And strColName <> "GroupID" Then
                         strColList = strColList & strColName & ", "
                         strParamList = strParamList & "@" & strColName & ", "
                     End If
@@ -406,8 +414,12 @@ Public Class frmImportPaste
                 intPos = InStr(strColName, "field")
 
                 If intPos <= 0 Then
-                    If strColName <> "Id" And strColName <> "Subscribed" Then
+                    If strColName <> "Id" And strColName <> "Subscribed" And strColName <> "GroupID" Then
                         adpSQL.InsertCommand.Parameters.Add(GetParameterSQL(strColName))
+                    End If
+
+                    If strColName = "Subscribed" Then
+                        bIncludeSubscribed = True
                     End If
                 End If
             Next
@@ -451,10 +463,13 @@ Public Class frmImportPaste
 
                 ' Add the rows from the main table first
                 For Each dc In ds1.Tables("Contacts").Columns
-                    ' Unlike the Access branch, Subscribed is never copied here, even when a
-                    ' column was mapped to it.
+                    ' As in the Access branch, Subscribed is True unless a column was mapped to it.
                     If dc.ColumnName = "Subscribed" Then
-                        ' Do Nothing
+                        If bIncludeSubscribed = False Then
+                            drNew("Subscribed") = True
+                        Else
+                            drNew("Subscribed") = dr(dc.ColumnName)
+                        End If
                     Else
                         drNew(dc.ColumnName) = dr(dc.ColumnName)
                     End If
@@ -478,11 +493,12 @@ Public Class frmImportPaste
             System.Windows.Forms.Application.DoEvents()
 
             Try
-                ' An exception from Update is shown here and the method goes on to the ErrCount
-                ' check below.
+                ' An exception from Update is shown and logged here, so the ErrCount check below
+                ' reports it.
                 adpSQL.Update(ds1, "Contacts")
             Catch ex As Exception
                 MsgBox(ex.ToString)
+                clsDB.WriteToErrorLog(ex.Message, ex.StackTrace, "Import")
             End Try
 
             ' END Import data into DataSet and the DataTable into the SQL Server database
@@ -704,6 +720,8 @@ Public Class frmImportPaste
                 GParam = New SqlParameter("@Fax", SqlDbType.NText, 50, "Fax")
             Case "GroupID"
                 GParam = New SqlParameter("@GroupID", SqlDbType.Int, 0, "GroupID")
+            Case "SubscribeDate"
+                GParam = New SqlParameter("@SubscribeDate", SqlDbType.DateTime, 8, "SubscribeDate")
             Case "Subscribed"
                 GParam = New SqlParameter("@Subscribed", SqlDbType.Bit, 1, "Subscribed")
             Case "Notes"

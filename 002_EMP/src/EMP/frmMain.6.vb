@@ -41,11 +41,12 @@ Partial Public Class frmMain
             ' of day D and a time of 9:30 give day D at 9:30.
             dtStartDateAndTime = DateTime.Parse(dtStart.ToShortDateString & " " & _
                                             dtSTime.ToShortTimeString)
+            dtLastRun = DateTime.Parse("1/1/1900")
             If Not dr.IsNull("LastRun") Then dtLastRun = dr("LastRun")
 
             ' A campaign runs for the first time only when its last run is earlier than its start
-            ' date and time. A campaign that has never run is treated as last run in 1900. Each
-            ' campaign's last run is read from its own row only when that row has one.
+            ' date and time. A campaign that has never run is treated as last run in 1900, whatever
+            ' the rows before it held.
             If dtLastRun < dtStartDateAndTime Then
                 If Now >= dtStartDateAndTime Then
                     sBar.Text = "Running Scheduled Campaign # " & intID.ToString
@@ -667,7 +668,7 @@ clean:
 
     Private Sub lstGroups_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstGroups.DragDrop
         ' Find where the drop occurred.
-        Dim dropInfo As ListViewHitTestInfo = lstGroups.HitTest(e.X, e.Y - RibbonControl1.Height - 20)
+        Dim dropInfo As ListViewHitTestInfo = lstGroups.HitTest(lstGroups.PointToClient(New Point(e.X, e.Y)))
         Dim dropItem As ListViewItem = dropInfo.Item
         If dropItem Is Nothing Then Exit Sub
 

@@ -255,6 +255,30 @@ Public Class CampaignTests
     End Sub
 
     <Fact>
+    Public Sub SchedulerRunsANeverRunCampaignListedAfterOneThatRanLater()
+        ' listed first: a daily campaign that ran a moment ago, after the second one's start
+        Dim c As Campaign = clsDB.GetCampaign(CreateCampaign("").CampaignID)
+        MainWindowTests.Schedule(c.CampaignID, Now.AddHours(-1))
+        c = clsDB.GetCampaign(c.CampaignID)
+        c.RepeatEvery = 1
+        c.RepeatInterval = "Day(s)"
+        clsDB.UpdateCampaignSettings(c)
+        clsDB.UpdateLastRun(c.CampaignID)
+        Global.My.MyProject.Forms.frmCampaignWiz = Nothing
+        Try
+            Using sink As New MailSink
+                sink.SendHere()
+                Dim wiz As frmCampaignWiz = CreateCampaign(NewGroupWithContact())
+                RunSchedulerWhenDue(wiz.CampaignID)
+                WaitFor(Function() clsDB.GetCampaign(wiz.CampaignID).Status = Campaign.enumStatus.Sent)
+                Assert.Equal({strStamp & "@example.test"}, sink.Recipients.ToArray)
+            End Using
+        Finally
+            clsDB.RemoveCampaignScheduled(c.CampaignID)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SchedulerSendsCampaignWhenDue()
         Using sink As New MailSink
             sink.SendHere()
@@ -315,6 +339,27 @@ Public Class CampaignTests
         Assert.Equal("Hello & welcome" & vbCrLf & "Line two" & vbCrLf & "three", wiz.txtPlain.Text)
         Click(wiz.btnNext)
         Assert.Equal(wiz.txtPlain.Text, SavedMessage(wiz.CampaignID).Plain)
+    End Sub
+
+    <Fact>
+    Public Sub AttachingAnotherFileOfTheSameNameSendsTheNewOne()
+        Dim wiz As frmCampaignWiz = CreateCampaign("")
+        Click(wiz.btnPrev)
+        Click(wiz.btnPrev)
+        Dim strName As String = "terms " & strStamp & ".txt"
+        Dim strDir As String = Path.Combine(Path.GetTempPath(), "emp-" & strStamp)
+        Directory.CreateDirectory(Path.Combine(strDir, "new"))
+        File.WriteAllText(Path.Combine(strDir, strName), "old terms")
+        File.WriteAllText(Path.Combine(strDir, "new", strName), "new terms")
+        dlg.OpenFiles = True
+        wiz.fdAttach.FileName = Path.Combine(strDir, strName)
+        Click(wiz.btnAttach)
+        wiz.txtAttach.Text = ""
+        wiz.fdAttach.FileName = Path.Combine(strDir, "new", strName)
+        Click(wiz.btnAttach)
+        Assert.Equal(strName, wiz.txtAttach.Text)
+        Dim strAttach As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "emp", "Attachments")
+        Assert.Equal("new terms", File.ReadAllText(Path.Combine(strAttach, strName)))
     End Sub
 
     <Fact>

@@ -8,10 +8,16 @@ Public Class ImportTests
         Dim f As New frmImportPaste With {.groupNumber = intGroup}
         Shown(f)
         ' as a spreadsheet copies them: ending in a line break
-        f.txtEmails.Text = "ann@example.test" & vbTab & "Ann" & vbCrLf & "bob@example.test" & vbTab & "Bob" & vbCrLf
+        f.txtEmails.Text = "ann@example.test" & vbTab & "Ann" & vbTab & "maybe" & vbCrLf & "bob@example.test" & vbTab & "Bob" & vbTab & "True" & vbCrLf
         Dim dt As DataTable = CType(f.dg.DataSource, DataTable)
         dt.Columns(0).ColumnName = "Email"
         dt.Columns(1).ColumnName = "FirstName"
+        dt.Columns(2).ColumnName = "Subscribed"
+        ' a value the column can't hold is reported, and a second try after mending it imports
+        f.btnImport.PerformClick()
+        Assert.Contains("Couldn't store <maybe> in Subscribed Column", dlg.LastText)
+        Assert.Equal(Cursors.Default, f.Cursor)
+        dt.Rows(0)(2) = "True"
         f.btnImport.PerformClick()
         Assert.Equal("Success! Imported 2 contacts", dlg.LastText)
         Dim ds As DataSet = clsDB.GetContactsBySubscribed(intGroup, True)

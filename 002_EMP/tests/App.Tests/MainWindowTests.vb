@@ -132,6 +132,31 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub DroppedGroupLandsOnTheGroupUnderThePointer()
+        Dim f As frmMain = Main
+        Dim strStamp As String = Guid.NewGuid.ToString("N").Substring(0, 8)
+        clsDB.SaveGroup(-1, "Drag A " & strStamp)
+        clsDB.SaveGroup(-1, "Drag B " & strStamp)
+        f.GetGroups()
+        Dim ptOld As Drawing.Point = f.Location
+        f.Location = New Drawing.Point(150, 120)
+        Try
+            Application.DoEvents()
+            Dim moved As ListViewItem = f.lstGroups.Items(0)
+            Dim target As ListViewItem = f.lstGroups.Items(f.lstGroups.Items.Count - 1)
+            Dim intTarget As Integer = target.Index
+            moved.Selected = True
+            ' drag events carry screen coordinates
+            Dim pt As Drawing.Point = f.lstGroups.PointToScreen(New Drawing.Point(target.Bounds.X + 2, target.Bounds.Y + 2))
+            GetType(frmMain).GetMethod("lstGroups_DragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f,
+                {f.lstGroups, New DragEventArgs(New DataObject(moved), 0, pt.X, pt.Y, DragDropEffects.Move, DragDropEffects.Move)})
+            Assert.Equal(intTarget, moved.Index)
+        Finally
+            f.Location = ptOld
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub MoveWithNoGroupChosenKeepsTheDialog()
         Main.btnMove.PerformClick()
         Dim m As frmMove = Application.OpenForms.OfType(Of frmMove).Last
@@ -146,7 +171,7 @@ End Class
 ''' <summary>
 ''' Modal windows block the test: this timer answers each message box with Answer (keeping its text
 ''' in LastText; a box without that button is closed, so the test fails on LastText instead of hanging),
-''' cancels a file dialog and closes the print preview, keeping the report it showed. The forms' background workers report back
+''' cancels a file dialog (or opens the file it names when OpenFiles is set) and closes the print preview, keeping the report it showed. The forms' background workers report back
 ''' on this thread, as under Application.Run (the test runner's context runs them on pool threads, beside the forms).
 ''' </summary>
 Friend Class Dialogs
@@ -155,6 +180,7 @@ Friend Class Dialogs
     Private WithEvents tmr As New Timer With {.Interval = 100}
     Public Answer As String = "OK"
     Public LastText As String = ""
+    Public OpenFiles As Boolean
     Public Previewed As System.Drawing.Printing.PrintDocument
 
     Public Sub New()
@@ -175,7 +201,10 @@ Friend Class Dialogs
                 f.Close()
                 Exit Sub
             End If
-            If f.GetType.Name = "DialogForm" AndAlso f.Visible Then f.Close() : Exit Sub
+            If f.GetType.Name = "DialogForm" AndAlso f.Visible Then
+                If OpenFiles Then CType(f.Controls.Cast(Of Control).First(Function(c) c.Text = "Open"), Button).PerformClick() Else f.Close()
+                Exit Sub
+            End If
             If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
                 LastText = CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
                 For Each c As Control In f.Controls
